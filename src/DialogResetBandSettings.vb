@@ -1,0 +1,28 @@
+Public Class DialogResetBandSettings
+
+    Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
+
+        DialogResult = DialogResult.OK
+        FormBandSettings.reset_defaults = True
+        Close()
+
+    End Sub
+
+    Private Sub CancelButton_Click(sender As Object, e As EventArgs) Handles Cancel_Button.Click
+
+        DialogResult = DialogResult.Cancel
+        ' Cancel clears the flag as well, so a True left by an earlier OK never survives a
+        ' cancelled dialog.
+        FormBandSettings.reset_defaults = False
+        Close()
+
+    End Sub
+
+    Private Sub DialogResetBandSettings_Load(sender As Object, e As EventArgs) Handles Me.Load
+
+        Me.Text = "Reset Band Plan " & FormMain.band_plan & " Band Settings"
+        Cancel_Button.BringToFront()
+
+    End Sub
+
+End Class
