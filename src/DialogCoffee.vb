@@ -18,12 +18,11 @@ Public Class DialogCoffee
     End Sub
 
     ''' <summary>
-    ''' Wired to the OK button despite its name; OK keeps the menu item by setting coffee_menu_item
-    ''' True.
+    ''' Wired to the OK button despite its name; OK keeps the main form's Donate menu item shown.
     ''' </summary>
     Private Sub DialogDoNotShowAgain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        FormMain.coffee_menu_item = True
+        FormMain.DonateToolStripMenuItem.Visible = True
         Me.Close()
     End Sub
 
@@ -51,11 +50,10 @@ Public Class DialogCoffee
     End Sub
 
     ''' <summary>
-    ''' Hides the item at once but leaves the dialog open; pressing OK afterwards sets
-    ''' coffee_menu_item True again.
+    ''' Hides the Donate item at once but leaves the dialog open; pressing OK afterwards shows it
+    ''' again.
     ''' </summary>
     Private Sub ButtonDoNotShowAgain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDND.Click
-        FormMain.coffee_menu_item = False
-        FormMain.CoffeeToolStripMenuItem.Visible = False
+        FormMain.DonateToolStripMenuItem.Visible = False
     End Sub
 End Class

@@ -246,7 +246,7 @@ Public Class FormGlobalLockouts
             End If
         Next y
 
-        Debug.Print("Check Count = " + CStr(FormMain.select_check_count))
+        Debug.Print("Check Count = " + CStr(FormMain.lof_select_check_count))
 
         FormMain.Lockout_Freqs_Get()
         lof_data_update()

@@ -189,9 +189,9 @@ Partial Public Class FormMain
     Private Sub ButtonReadScanner_Click(sender As Object, e As EventArgs) Handles ButtonReadScanner.Click
         Call Move_Reg_Loc()
         ' Status polling is paused during the full read so its commands do not mix with the read
-        ' on the same port. It restarts only after Scanner_Read returns.
+        ' on the same port. It restarts only after SyncScanner returns.
         TimerStatus.Stop()
-        Call Scanner_Read()
+        Call SyncScanner()
         TimerStatus.Start()
         Exit Sub
     End Sub
@@ -202,7 +202,7 @@ Partial Public Class FormMain
         ' exactly one MODE command per switch.
         If scanner_sync Or scanner_load Then Exit Sub
         If RadioButtonCCModeOff.Checked = True Then
-            Call SerialPort_Write("MODE:0")
+            Call Close_Call_Settings_Set("MODE:0")
         End If
         Exit Sub
     End Sub
@@ -210,7 +210,7 @@ Partial Public Class FormMain
     Private Sub RadioButtonCCModePRI_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonCCModePRI.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub
         If RadioButtonCCModePRI.Checked = True Then
-            Call SerialPort_Write("MODE:1")
+            Call Close_Call_Settings_Set("MODE:1")
         End If
         Exit Sub
     End Sub
@@ -218,7 +218,7 @@ Partial Public Class FormMain
     Private Sub RadioButtonCCModeDND_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonCCModeDND.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub
         If RadioButtonCCModeDND.Checked = True Then
-            Call SerialPort_Write("MODE:2")
+            Call Close_Call_Settings_Set("MODE:2")
         End If
         Exit Sub
     End Sub
@@ -226,7 +226,7 @@ Partial Public Class FormMain
     Private Sub RadioButtonCCModeOnly_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonCCModeOnly.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub
         If RadioButtonCCModeOnly.Checked = True Then
-            Call SerialPort_Write("MODE:3")
+            Call Close_Call_Settings_Set("MODE:3")
         End If
         Exit Sub
     End Sub
@@ -244,7 +244,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 1, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -257,7 +257,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 2, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -270,7 +270,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 3, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 4, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -296,7 +296,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 5, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -312,7 +312,7 @@ Partial Public Class FormMain
         Else
             Mid(temp_string, 6, 1) = "0"
         End If
-        Call SerialPort_Write("BAND:" + temp_string)
+        Call Close_Call_Settings_Set("BAND:" + temp_string)
         Exit Sub
     End Sub
 
@@ -325,7 +325,7 @@ Partial Public Class FormMain
         Else
             temp_string = "0"
         End If
-        Call SerialPort_Write("BEEP:" + temp_string)
+        Call Close_Call_Settings_Set("BEEP:" + temp_string)
         Exit Sub
     End Sub
 
@@ -338,7 +338,7 @@ Partial Public Class FormMain
         Else
             temp_string = "0"
         End If
-        Call SerialPort_Write("LAMP:" + temp_string)
+        Call Close_Call_Settings_Set("LAMP:" + temp_string)
         Exit Sub
     End Sub
 
@@ -353,7 +353,7 @@ Partial Public Class FormMain
         Else
             temp_string = "1"
         End If
-        Call SerialPort_Write("LOCK:" + temp_string)
+        Call Close_Call_Settings_Set("LOCK:" + temp_string)
         Exit Sub
     End Sub
 
@@ -378,7 +378,7 @@ Partial Public Class FormMain
         ' Delay and tone flag are always written together as "delay,flag". Here the stored
         ' scc_delay is reused, so only the flag changes, for example "2,1".
         temp_string2 = scc_delay + "," + temp_string
-        Call CTCSSDCSCodeDelay_Write(temp_string2)
+        Call Search_Close_Call_Settings_Set(temp_string2)
         Exit Sub
     End Sub
 
@@ -393,7 +393,7 @@ Partial Public Class FormMain
         ' The stored scc_tone is reused, so only the delay changes. A delay of 0 is still written
         ' after the warning.
         temp_string2 = temp_string + "," + scc_tone
-        Call CTCSSDCSCodeDelay_Write(temp_string2)
+        Call Search_Close_Call_Settings_Set(temp_string2)
         Exit Sub
     End Sub
 
@@ -408,7 +408,7 @@ Partial Public Class FormMain
         Else
             temp_string = "0"
         End If
-        Call WeatherAlertPriority_Write(temp_string)
+        Call Weather_Settings_Set(temp_string)
     End Sub
 
     Private Sub ButtonScanBanks_Click(sender As Object, e As EventArgs) Handles ButtonScanBanks.Click
@@ -439,7 +439,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = False
                 service_scan_active = False
                 service_scan_last_active = False
-                Call Scanner_Update_Display()
+                Call kk()
             End If
         Else
         End If
@@ -470,7 +470,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = True
                 service_scan_active = False
                 service_scan_last_active = False
-                Call Scanner_Update_Display()
+                Call kk()
             End If
         Else
         End If
@@ -508,7 +508,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = False
                 service_scan_active = True
                 service_scan_last_active = True
-                Call Scanner_Update_Display()
+                Call kk()
             End If
         Else
         End If
@@ -529,7 +529,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub CheckBoxAScan_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAScan_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAScan.CheckedChanged
         ' Checking one automatic box clears the other two, so at most one of the automatic flags
         ' is True at a time.
         If CheckBoxAScan.Checked Then
@@ -543,7 +543,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub CheckBoxASrch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxASrch_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxASrch.CheckedChanged
         If CheckBoxASrch.Checked Then
             CheckBoxAScan.Checked = False
             CheckBoxASvc.Checked = False
@@ -555,7 +555,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub CheckBoxASvc_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxASvc_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxASvc.CheckedChanged
         If CheckBoxASvc.Checked Then
             CheckBoxAScan.Checked = False
             CheckBoxASrch.Checked = False
@@ -613,7 +613,7 @@ Partial Public Class FormMain
                     service_scan_active = False
                 Else
                 End If
-                Call Scanner_Update_Display()
+                Call kk()
             End If
         Else
         End If

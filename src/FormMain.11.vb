@@ -328,7 +328,7 @@ Partial Public Class FormMain
             End If
             ProgressBarRSSI.Value = 0
         Else
-            Fix_RTL_Meter_Colors()
+            RSSI_Get()
             LabelMute.BackColor = System.Drawing.SystemColors.Control
             If recording_flag Then
                 If auto_split_flag Then
@@ -792,7 +792,7 @@ Partial Public Class FormMain
                 line6x = ""
             End If
 
-            Set_Eash_Bank_Data()
+            kk()
 
             TextBoxDispLine1.Text = line1x
             TextBoxDispLine2.Text = line2x
@@ -830,7 +830,7 @@ Partial Public Class FormMain
         ' the HTML output.
         If current_frequency <> ftp_html_freq_last Then
             If ftp_html_file_enable Then 'Dual mode use the same timer in background instead of special dedicated timers/code
-                Write_html_info(squelch_status, False)
+                ftp_html(squelch_status, False)
             End If
         End If
 

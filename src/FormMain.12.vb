@@ -89,7 +89,7 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub kk()
 
-        lc()
+        FillScanBankCheckBoxToolTips()
 
         'set colours
         ButtonDropBank1.BackColor = System.Drawing.SystemColors.Control

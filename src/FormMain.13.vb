@@ -500,7 +500,7 @@ Partial Public Class FormMain
                             Else
                                 If InStr(last_temporary_records, valid_file_data_part) > 0 Then
                                 Else
-                                    Old_Data_File_Format()
+                                    ScannerDataSetSubsToDefaults()
                                 End If
                             End If
                         End If
@@ -531,7 +531,7 @@ Partial Public Class FormMain
                                 Backlight_Set(current_data)
                             Case "BSV="
                                 current_data = Mid(last_temporary_records, 5, 2)
-                                Battery_Save_Set(current_data)
+                                Battery_Set(current_data)
                             Case "KBP="
                                 current_data = Mid(last_temporary_records, 5)
                                 KeyStat_Set(current_data)
@@ -540,32 +540,32 @@ Partial Public Class FormMain
                                 Band_Plan_Set(current_data)
                             Case "PRI="
                                 current_data = Mid(last_temporary_records, 5, 1)
-                                Priority_Mode_Set(current_data)
+                                Priority_Mode_Set_Plan(current_data)
                             Case "CLC="
                                 current_data = Mid(last_temporary_records, 5)
-                                Close_Call_Set(current_data)
+                                Close_Call_Settings_Set(current_data)
                             Case "SCO="
                                 current_data = Mid(last_temporary_records, 5)
-                                Search_Close_Call_Options_Set(current_data)
+                                Search_Close_Call_Settings_Set(current_data)
                             Case "SSG="
                                 current_data = Mid(last_temporary_records, 5, 10)
-                                Service_Search_Group_Set(current_data)
+                                Service_Banks_Set(current_data)
                             Case "SCG="
                                 current_data = Mid(last_temporary_records, 5, 10)
-                                Scan_Channel_Group_Set(current_data)
+                                Scan_Banks_Set(current_data)
                             Case "CIN="
                                 temporary_value = CInt(Mid(last_temporary_records, 5, 3))
                                 FormWaitWritingScanner.ProgressBarWriteScanner.Value = temporary_value
                                 current_data = Mid(last_temporary_records, 5)
-                                Channel_Info_Set(current_data)
+                                Scan_Channel_Settings_Load(current_data)
                                 Scan_Channel_Settings_Set(temporary_value)
                             Case "CSG="
                                 current_data = Mid(last_temporary_records, 5, 10)
-                                Custom_Search_Group_Set(current_data)
+                                Custom_Scan_Banks_Set(current_data)
                             Case "CSP="
                                 temporary_value = CInt(Mid(last_temporary_records, 5, 2))
                                 current_data = Mid(last_temporary_records, 5)
-                                Custom_Search_Settings_Set(current_data)
+                                Custom_Scan_Banks_Load_Settings(current_data)
                                 Custom_Scan_Banks_Set_Settings(temporary_value)
                             Case "LOF="
                                 temporary_value = CInt(Mid(last_temporary_records, 5, 3))
@@ -581,7 +581,7 @@ Partial Public Class FormMain
                                 Set_Custom_Bank_Tool_Tips()
                             Case "WXS="
                                 current_data = Mid(last_temporary_records, 5, 1)
-                                Weather_Priority_Set(current_data)
+                                Weather_Settings_Set(current_data)
                         End Select
                         last_temporary_records = ""   ' start to build new record
                     Else    'add valid character on to last record

@@ -29,13 +29,13 @@ Partial Public Class FormMain
                     file_directory = IO.Path.GetDirectoryName(fname)
 
                     scanner_settings_file = fname
-                    ' NavigatorRestore runs before LoadSettings, while the previous settings are
+                    ' LoadPREVfile runs before Scanner_Data_File_Read, while the previous settings are
                     ' still in place.
                     If autoprev_flag = True Then
-                        NavigatorRestore()
+                        LoadPREVfile()
                     End If
 
-                    LoadSettings(scanner_settings_file)
+                    Scanner_Data_File_Read(scanner_settings_file)
                     Exit Do
                 End If
             End If

@@ -290,7 +290,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub GroupBoxBandStepMode_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GroupBoxBandStepMode_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxBandStepMode.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ColorDialog1.ShowDialog()
             GroupBoxBandStepMode.BackColor = ColorDialog1.Color
@@ -298,7 +298,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub GroupBoxNotepad_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GroupBoxNotepad_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxNotepad.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ColorDialog1.ShowDialog()
             GroupBoxNotepad.BackColor = ColorDialog1.Color
@@ -306,7 +306,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub GroupBoxRecord_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GroupBoxRecord_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxRecord.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ColorDialog1.ShowDialog()
             GroupBoxRecord.BackColor = ColorDialog1.Color
@@ -336,8 +336,8 @@ Partial Public Class FormMain
     '----------------------------------------------------------------------------------------------
 
     Private Sub TextBoxBatV_MouseHover(sender As System.Object, e As System.EventArgs) Handles TextBoxBatV.MouseHover
-        ' gx runs each time the pointer hovers, before the battery dialog opens.
-        gx()
+        ' Battery_Voltage_Get runs each time the pointer hovers, before the battery dialog opens.
+        Battery_Voltage_Get()
 
         DialogBattery.Show()
 
@@ -479,7 +479,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub WebSupportPage_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub WebSupportPage_Click(sender As System.Object, e As System.EventArgs) Handles SupportToolStripMenuItem.Click
         ' There is no Try here, unlike the help item, so a failure to open the URL propagates as
         ' an exception.
         Process.Start(websupport_url)
@@ -589,11 +589,11 @@ Partial Public Class FormMain
 
 
         ' Guards against a second ShowDialog while the donate dialog is already open.
-        If DialogDonate.dialogdonateopen = True Then
+        If DialogCoffee.dialogcoffeeopen = True Then
             Exit Sub
         End If
 
-        DialogDonate.ShowDialog()
+        DialogCoffee.ShowDialog()
 
     End Sub
 

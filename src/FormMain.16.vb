@@ -102,7 +102,7 @@ Partial Public Class FormMain
 
 #Region "Loading Saving RSF Files..."
 
-    Private Sub LoadRSFFile(sender As Object, e As EventArgs)
+    Private Sub LoadRSFFile_Click(sender As Object, e As EventArgs) Handles LoadRSFFile.Click
         WriteLog("=> LoadRSFFile(File)")
         While (True)
             OpenFileDialog.InitialDirectory = file_directory
@@ -320,7 +320,7 @@ Partial Public Class FormMain
 
 
     End Sub
-    Private Sub SaveRSFFile(sender As Object, e As EventArgs)
+    Private Sub SaveRSFFile_Click(sender As Object, e As EventArgs) Handles SaveRSFFile.Click
         WriteLog("=> SaveRSFFile")
         While (True)
             SaveFileDialog.InitialDirectory = file_directory
@@ -569,7 +569,7 @@ Partial Public Class FormMain
         ' Four digits, so 7 gives "PREV0007.txt".
         prev_save_file = prev_save_dir & "\PREV" & CStr(prevnnnn).PadLeft(4, pad_zero) & ".txt"
 
-        Data_File_Save(prev_save_file)
+        Scanner_Data_File_Save(prev_save_file)
     End Sub
 
 
@@ -577,7 +577,7 @@ Partial Public Class FormMain
         Dim prev_save_file As String
         ' Fixed name, overwritten on every call.
         prev_save_file = file_directory & "\PREVlast.txt"
-        Data_File_Save(prev_save_file)
+        Scanner_Data_File_Save(prev_save_file)
     End Sub
 
 #End Region
@@ -585,7 +585,7 @@ Partial Public Class FormMain
 
 #Region "Options..."
 
-    Private Sub ButtonCloneOptions_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCloneOptions_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemOptions.Click
         FormOptions.Show()
     End Sub
 
@@ -602,7 +602,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub ButtonMute_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonMute_Click(sender As Object, e As EventArgs) Handles ButtonMute.Click
         If Not audio_volume_off Then
             ' CInt throws if volume is not numeric. The value is kept so that unmuting restores
             ' it.
@@ -610,12 +610,12 @@ Partial Public Class FormMain
             audio_volume_off = True
             ButtonMute.Text = "Off"
 
-            SetScannerVolume(CStr(0))
+            Volume_Set(CStr(0))
         Else
             audio_volume_off = False
             ButtonMute.Text = "On"
 
-            SetScannerVolume(CStr(audio_volume_last))
+            Volume_Set(CStr(audio_volume_last))
         End If
     End Sub
 

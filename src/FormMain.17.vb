@@ -3,7 +3,6 @@ Imports Un4seen.Bass.Misc
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
-    Public Const webcomments_url As String = "http://www.scanner-comments.example/scan125/comments"
 
     'Runlog file name
 
@@ -31,7 +30,7 @@ Partial Public Class FormMain
     Private WithEvents u As GroupBox
     Private WithEvents be As CheckBox
 
-    Private Sub ButtonSquelchOnOff_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonSquelchOnOff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSquelchOnOff.Click
 
         If squelch_level_off = False Then
             ' squelch is a String, so a non-numeric value raises InvalidCastException here. The
@@ -39,16 +38,16 @@ Partial Public Class FormMain
             squelch_level_last = squelch
             squelch_level_off = True
             ButtonSquelchOnOff.Text = "Off"
-            Scanner_Write_Squelch_Redraw(0)                    'Set squelch to zero
+            Squelch_Set(0)                    'Set squelch to zero
         Else
             squelch_level_off = False
             ButtonSquelchOnOff.Text = "On"
-            Scanner_Write_Squelch_Redraw(squelch_level_last)   'Restore squelch
+            Squelch_Set(squelch_level_last)   'Restore squelch
         End If
 
     End Sub
 
-    Private Sub GroupBoxLabelNLog_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GroupBoxLabelNLog_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonNotepadViewEdit.Click
 
         ' Ctrl-click opens the frequency log; a plain click opens the notepad.
         If (Control.ModifierKeys And Keys.Control) = Keys.Control Then
@@ -61,7 +60,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub Label7_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label7_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonLogCurrent.Click
 
         ' notepad_log_current is raised around this one call so that only this entry is marked for
         ' the runlog.
@@ -207,7 +206,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub Label2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCCBank.Click
         FormCloseCallBank.Show()
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class FormMain
 
 #Region "Audio Record & Play"
 
-    Private Sub ButtonRecord_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonRecord_Click(sender As Object, e As EventArgs) Handles ButtonRecord.Click
 
         audio_rc = 0
 
@@ -159,52 +159,52 @@ Partial Public Class FormMain
             ' The delegate is kept in a field, not a local, so the garbage collector cannot
             ' reclaim it while BASS is still calling it from native code for the life of the
             ' recording.
-            _myRecProc = New Un4seen.Bass.RECORDPROC(AddressOf RECORDINGPROCESS) ' Define Recording Process
+            _recproc = New Un4seen.Bass.RECORDPROC(AddressOf MyRecording) ' Define Recording Process
             audio_rc = Bass.BASS_ErrorGetCode()
             If audio_rc <> 0 Then
-                ShowRecError("BASS _myRecProc RECORDPROC Error - Recording Cancelled!", audio_rc)
+                ShowRecError("BASS _recproc RECORDPROC Error - Recording Cancelled!", audio_rc)
                 Return
             End If
         Catch ex As Exception
             audio_rc = Bass.BASS_ErrorGetCode()
-            ShowRecError("BASS _myRecProc RECORDPROC Error - Recording Cancelled!" & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
+            ShowRecError("BASS _recproc RECORDPROC Error - Recording Cancelled!" & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
             Return
         End Try
 
         Try
             ' Two channels of 32-bit float samples are captured at sample_frequency. The call
             ' starts capturing as soon as it returns.
-            _myHandle = Bass.BASS_RecordStart(sample_frequency, 2, BASSFlag.BASS_DEFAULT Or BASSFlag.BASS_SAMPLE_FLOAT, _myRecProc, IntPtr.Zero)
+            _recHandle = Bass.BASS_RecordStart(sample_frequency, 2, BASSFlag.BASS_DEFAULT Or BASSFlag.BASS_SAMPLE_FLOAT, _recproc, IntPtr.Zero)
             audio_rc = Bass.BASS_ErrorGetCode()
             If audio_rc <> 0 Then
-                ShowRecError("BASS _myHandle RecordStart Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by a conflict between your sound card MIC, LINE or other record inputs being set to 'Listen To' as well as any MIXER record input also being to 'Listen To'." & vbCrLf & vbCrLf & "In Windows Sound Settings remove the 'Listen To on any record mixer input.", audio_rc)
+                ShowRecError("BASS _recHandle RecordStart Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by a conflict between your sound card MIC, LINE or other record inputs being set to 'Listen To' as well as any MIXER record input also being to 'Listen To'." & vbCrLf & vbCrLf & "In Windows Sound Settings remove the 'Listen To on any record mixer input.", audio_rc)
                 Return
             End If
         Catch ex As Exception
             audio_rc = Bass.BASS_ErrorGetCode()
-            ShowRecError("BASS _myHandle RecordStart Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by a conflict between your sound card MIC, LINE or other record inputs being set to 'Listen To' as well as any MIXER record input also being to 'Listen To'." & vbCrLf & vbCrLf & "In Windows Sound Settings remove the 'Listen To on any record mixer input." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
+            ShowRecError("BASS _recHandle RecordStart Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by a conflict between your sound card MIC, LINE or other record inputs being set to 'Listen To' as well as any MIXER record input also being to 'Listen To'." & vbCrLf & vbCrLf & "In Windows Sound Settings remove the 'Listen To on any record mixer input." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
             Return
         End Try
 
         Try
             ' The file is written at 24 bits per sample, whatever the float capture format is.
             ' Opening it here creates or overwrites audio_file.
-            _waveWriter = New WaveWriter(audio_file, _myHandle, 24, True) '  SOUND RECORDER Sets up the WAV File
+            g = New WaveWriter(audio_file, _recHandle, 24, True) '  SOUND RECORDER Sets up the WAV File
             audio_rc = Bass.BASS_ErrorGetCode()
             If audio_rc <> 0 Then
-                ShowRecError("BASS _waveWriter WaveWriter Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by having your Microphone access turned OFF." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow access to the microphone on this device' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow apps to access your microphone' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow desktop apps to access your microphone' to ON.", audio_rc)
+                ShowRecError("BASS g WaveWriter Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by having your Microphone access turned OFF." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow access to the microphone on this device' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow apps to access your microphone' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow desktop apps to access your microphone' to ON.", audio_rc)
                 Return
             End If
         Catch ex As Exception
             audio_rc = Bass.BASS_ErrorGetCode()
-            ShowRecError("BASS _waveWriter WaveWriter Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by having your Microphone access turned OFF." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow access to the microphone on this device' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow apps to access your microphone' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow desktop apps to access your microphone' to ON." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
+            ShowRecError("BASS g WaveWriter Error - Recording Cancelled!" & vbCrLf & vbCrLf & "This can be caused by having your Microphone access turned OFF." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow access to the microphone on this device' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow apps to access your microphone' to ON." & vbCrLf & vbCrLf & "In PC SETTINGS -> PRIVACY -> MICROPHONE set 'Allow desktop apps to access your microphone' to ON." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
             Return
         End Try
 
         Try
             ' Calling ChannelPlay on a recording handle starts or resumes capture. Pause uses the
             ' same call to resume, so one file spans both parts.
-            Bass.BASS_ChannelPlay(_myHandle, False)  ' Play the recorded data (live play)
+            Bass.BASS_ChannelPlay(_recHandle, False)  ' Play the recorded data (live play)
         Catch ex As Exception
             audio_rc = Bass.BASS_ErrorGetCode()
             ShowRecError("BASS ChannelPlay Error." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
@@ -241,7 +241,7 @@ Partial Public Class FormMain
         Application.DoEvents()
 
     End Sub   ' START AUDIO RECORDING
-    Private Sub ButtonStop_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonStop_Click(sender As Object, e As EventArgs) Handles ButtonStop.Click
 
         audio_rc = 0
 
@@ -252,13 +252,13 @@ Partial Public Class FormMain
         ' WAV file, so it must run after the stop.
         If recording_flag Then
             Try
-                Bass.BASS_ChannelStop(_myHandle)  ' Stop the recording channel
+                Bass.BASS_ChannelStop(_recHandle)  ' Stop the recording channel
             Catch ex As Exception
                 audio_rc = Bass.BASS_ErrorGetCode()
                 ShowRecError("BASS ChannelStop Error (while recording)." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
             End Try
-            If _waveWriter IsNot Nothing Then
-                _waveWriter.Close()
+            If g IsNot Nothing Then
+                g.Close()
             End If
         End If
 
@@ -284,7 +284,7 @@ Partial Public Class FormMain
 
     End Sub   ' STOP AUDIO RECORDING
 
-    Private Sub ButtonPlayRecording_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonPlayRecording_Click(sender As Object, e As EventArgs) Handles ButtonPlay.Click
 
         audio_rc = 0
 
@@ -306,7 +306,7 @@ Partial Public Class FormMain
 
     End Sub   ' PLAY CURRENT AUDIO RECORDING FILE
 
-    Private Sub ButtonPause_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonPause_Click(sender As Object, e As EventArgs) Handles ButtonPause.Click
 
         audio_rc = 0
 
@@ -318,7 +318,7 @@ Partial Public Class FormMain
                 Try
                     ' BASS_ChannelPause halts capture on the recording handle without closing the
                     ' writer.
-                    Bass.BASS_ChannelPause(_myHandle)  ' Pause the recording channel
+                    Bass.BASS_ChannelPause(_recHandle)  ' Pause the recording channel
                 Catch ex As Exception
                     ShowRecError("BASS ChannelPause Error (while recording)." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
                 End Try
@@ -342,7 +342,7 @@ Partial Public Class FormMain
         Else
             If recording_flag Then
                 Try
-                    Bass.BASS_ChannelPlay(_myHandle, False)  ' Start the recording channel
+                    Bass.BASS_ChannelPlay(_recHandle, False)  ' Start the recording channel
                 Catch ex As Exception
                     audio_rc = Bass.BASS_ErrorGetCode()
                     ShowRecError("BASS ChannelPlay Error (while recording & paused)." & vbCrLf & vbCrLf & "BASS Exception: " & ex.ToString(), audio_rc)
@@ -368,7 +368,7 @@ Partial Public Class FormMain
 
     End Sub   ' PAUSE & CONTINUE AUDIO RECORDING
 
-    Private Sub CheckBoxAutoRecord_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAutoRecord_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAutoRecord.CheckedChanged
 
         If CheckBoxAutoRecord.Checked = True Then
             auto_record_flag = True
@@ -378,7 +378,7 @@ Partial Public Class FormMain
 
     End Sub   ' AUTO START AUDIO RECORDING
 
-    Private Sub CheckBoxAutoPause_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAutoPause_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAutoPause.CheckedChanged
 
         If CheckBoxAutoPause.Checked = True Then
             auto_pause_flag = True
@@ -388,7 +388,7 @@ Partial Public Class FormMain
 
     End Sub ' AUTO PAUSE AUDIO RECORDING WITH MUTE
 
-    Private Sub CheckBoxAutoSplit_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxAutoSplit_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAutoSplit.CheckedChanged
 
         If CheckBoxAutoSplit.Checked = True Then
             auto_split_flag = True
@@ -398,7 +398,7 @@ Partial Public Class FormMain
 
     End Sub ' AUTO SPLIT AUDIO RECORDING
 
-    Private Sub ButtonRecord_PlaySaved_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonRecord_PlaySaved_Click(sender As Object, e As EventArgs) Handles ButtonPlaySaved.Click
 
         WriteLog("=> PlaySaved")
 

@@ -3,7 +3,6 @@ Partial Public Class FormMain
 
 #Region "Variables"
 
-    Public Const author As String = "Alex Morgan"
 
 #End Region
 

@@ -11,7 +11,7 @@ Partial Public Class FormMain
 
 #Region "Variables Definitions"
 
-    Dim registration_required As Boolean = False
+    Public registration_required As Boolean = False
     Dim test_console_enable As Boolean = False
     Dim new_functions_enable As Boolean = False
     Dim log_data_enable As Boolean = False
@@ -27,33 +27,33 @@ Partial Public Class FormMain
     ''' </summary>
     Dim s_buffer() As Byte = New Byte(1000) {}
     Dim charity_name As String = "DEBRA" 'dont change!
-    Dim app_name As String = My.Application.Info.AssemblyName
+    Public app_name As String = My.Application.Info.AssemblyName
     Dim program_banner As String = ""
     Dim banner_txt As String = ""
     Dim banner_msg As String = ""
 
-    Dim today As Integer = 0
-    Dim update_last_checked As Integer = 0
-    Dim update_check_period As Integer = 5
-    Dim update_check_enabled As Boolean = False
-    Dim update_check_auto As Boolean = False
+    Public today As Integer = 0
+    Public update_last_checked As Integer = 0
+    Public update_check_period As Integer = 5
+    Public update_check_enabled As Boolean = False
+    Public update_check_auto As Boolean = False
 
     Dim auto_wav_delete_enabled As Boolean = False
-    Dim auto_wav_delete_days As Long = 365
+    Public auto_wav_delete_days As Long = 365
     Dim def_auto_wav_delete_days As Integer = 365
 
     Dim wav_sub_directory_enable As Boolean = False
-    Dim wav_delete_cancel_all As Boolean = False
+    Public wav_delete_cancel_all As Boolean = False
 
     Dim expired As Boolean = False
     Dim expiry_date_time As Date
 
-    Dim form_snap_size As Integer = 30
+    Public form_snap_size As Integer = 30
 
-    Dim pad_zero As Char = "0"
+    Public pad_zero As Char = "0"
     Dim pad_hash As Char = "#"
     Dim pad_star As Char = "*"
-    Dim pad_space As Char = " "
+    Public pad_space As Char = " "
 
     ''' <summary>
     ''' Captured at construction, before FormMain_Load switches the thread culture.
@@ -61,44 +61,44 @@ Partial Public Class FormMain
     Dim local_culture As String = System.Threading.Thread.CurrentThread.CurrentCulture.ToString()
     Dim scan125_culture As String = "en-GB"
 
-    Dim user As String = ""
+    Public user As String = ""
 
     Dim run_counter As Double = 100
     Dim run_counter_trigger As Double = 100
     Dim run_counter_check_enabled As Boolean = True
-    Dim registration_prompt As Boolean = True
+    Public registration_prompt As Boolean = True
     ''' <summary>
     ''' Upper bound 100, so 101 elements, indices 0 to 100.
     ''' </summary>
-    Dim registered(100) As Boolean
+    Public registered(100) As Boolean
     ''' <summary>
     ''' At field initialisation Rnd runs before Randomize, so this value repeats each run. It is
     ''' recomputed after Randomize in FormMain_Load, giving 1 to 100.
     ''' </summary>
-    Dim reg_ix As Integer = Int((100 * Rnd()) + 1)
+    Public reg_ix As Integer = Int((100 * Rnd()) + 1)
     Dim reg_check_running As Boolean = False
 
-    Dim valid_file_header As String = "#scan125#"
+    Public valid_file_header As String = "#scan125#"
     Dim valid_file_header_butel As String = "RS file V"
     Dim valid_file_data_full As String = "#full#"
-    Dim valid_file_data_part As String = "#part#"
-    Dim file_copyright_header As String = ""
+    Public valid_file_data_part As String = "#part#"
+    Public file_copyright_header As String = ""
     Dim valid_comment_chars As String = "!*'"
 
     Dim scanner_rsf_file As String = ""
 
-    Dim file_directory As String = ""
+    Public file_directory As String = ""
     Dim program_directory As String = ""
 
     '
     '  Program Variables
     '
     Dim program_load As Boolean = True
-    Dim autoprev_flag As Boolean = True
+    Public autoprev_flag As Boolean = True
     Dim prevnnnn As Integer = 0
-    Dim prevnnnn_max As Integer = def_port_timeout
+    Public prevnnnn_max As Integer = def_port_timeout
 
-    Dim rssi_base As Integer = 200
+    Public rssi_base As Integer = 200
     Dim rssi_base_default As Integer = 200
     '
     '  Port running status Timer "STS" display and TimerClock tick chime
@@ -113,16 +113,16 @@ Partial Public Class FormMain
     Dim latency_chime_count As Integer = 0
     '
     ' For future
-    Dim big_display_enabled As Boolean = False
-    Dim ribbon_display_enabled As Boolean = False
+    Public big_display_enabled As Boolean = False
+    Public ribbon_display_enabled As Boolean = False
 
     '
     ' Scanner Variables
     '
-    Dim ubc125xlt As Boolean = False
-    Dim bc125at As Boolean = False
-    Dim ubc126at As Boolean = False
-    Dim ae125h As Boolean = False
+    Public ubc125xlt As Boolean = False
+    Public bc125at As Boolean = False
+    Public ubc126at As Boolean = False
+    Public ae125h As Boolean = False
     Dim model_not_supported As Boolean = False
     '
     '  Port (COM) variables
@@ -136,7 +136,7 @@ Partial Public Class FormMain
     Dim port_active As Boolean   '  not used
     Dim port_present As Boolean = False
     Dim port_selected As Boolean = False
-    Dim port_enabled As Boolean = False
+    Public port_enabled As Boolean = False
     Dim port_name As String = "?"
     Dim port_name_last_used As String = "none"
     Dim port_rate As String = def_port_rate
@@ -149,7 +149,7 @@ Partial Public Class FormMain
     Dim com_send_done As Boolean = False
     Dim com_read_done As Boolean = False
     Dim com_ex_msg As String = ""
-    Dim com_do_not_error As Boolean = False
+    Public com_do_not_error As Boolean = False
     Dim com_read_method As String = "READLINE"
 
     Dim com_cmd_retry As Integer = 3
@@ -200,8 +200,8 @@ Partial Public Class FormMain
 
         BassNet.Registration("bass.net@scan-software.example", "YOUR-BASSNET-REGISTRATION-KEY")
 
-        AddHandler Microsoft.Win32.SystemEvents.PowerModeChanged, AddressOf SystemEvents_PowerModeChanged
-        AddHandler Microsoft.Win32.SystemEvents.SessionEnding, AddressOf SystemEvents_SessionEnding
+        AddHandler Microsoft.Win32.SystemEvents.PowerModeChanged, AddressOf FormMain_ResumeSuspend
+        AddHandler Microsoft.Win32.SystemEvents.SessionEnding, AddressOf FormMain_SessionEnding
 
         RadioButtonBP1.Enabled = False
         RadioButtonBP2.Enabled = False
@@ -262,13 +262,13 @@ Partial Public Class FormMain
 
         ButtonScanScanActive_And_Disable()
         programch_band_setup()                        ' Frequency Band Limits, CTCSS/DCS tone Table Setup, Custom Scan Setup
-        Initial_Settings_Read()
+        Ini_Data_Read()
         Initial_Settings_Apply()
         If log_data_enable Then
             log_data_flag = True
         End If
         If ftp_html_file_enable Then
-            Ftp_Html_Update(False, True)
+            ftp_html(False, True)
         End If
         TimerClock.Start()
         latency_timer.Start()
@@ -285,7 +285,6 @@ Partial Public Class FormMain
         ' "dd/MM/yyyy,HH:mm:ss,GMT". This relies on that exact layout.
         notepad_time_csv = (Mid(notepad_time, 1, 10) & (",") & Mid(notepad_time, 12, 8) & (",") & Mid(notepad_time, 21, 3))
         Notepad_Data_Read()
-        LoadCustomSearchFile()
         Com_Port_Setup()
         If model_not_supported Then
             Scanner_Functions("disable")
@@ -321,7 +320,6 @@ Partial Public Class FormMain
             Label1.Location = New Point(CInt(Mid(cMi, 1, 2)), CInt(Mid(cMi, 3, 2)))     'Mainform location.   
             Label2.Location = New Point(bat_meter_pos_x, bat_meter_pos_y)      'Bat Meter Location.
 
-            Branding_Setup()
             If registration_required Then
                 TimerRegistration.Start()
             Else
@@ -360,7 +358,6 @@ Partial Public Class FormMain
 
             GetRecordSources()
             Recording_Directory_Setup()
-            DataGridViewSetup()
             Me.Focus()
             Me.Select()
         End If
@@ -404,18 +401,15 @@ Partial Public Class FormMain
                     End If
                 End If
 
-                If port_enabled Then Global_Scan_State_Get()
-                If port_enabled Then Channel_Params_Get()
-                If port_enabled Then Scan_State_Get()
-                If port_enabled Then CC_State_Get()
-                If port_enabled Then Global_CC_State_Get()
+                If port_enabled Then Close_Call_Settings_Get()
+                If port_enabled Then Search_Close_Call_Settings_Get()
                 If port_enabled Then Scanner_Settings_Get()
                 ' Band plan is skipped only for a BC125AT below the required firmware; other
                 ' models always read it.
                 If port_enabled And firmware_ok Then Band_Plan_Get()
-                If port_enabled Then Global_Scan_Active_Banks_Get()
-                If port_enabled Then Search_Active_Banks_Get()
-                If port_enabled Then Service_Active_Banks_Get()
+                If port_enabled Then Scan_Banks_Get()
+                If port_enabled Then Custom_Scan_Banks_Get()
+                If port_enabled Then Service_Banks_Get()
                 If port_enabled Then Priority_Mode_Get()
 
                 If port_enabled Then
@@ -427,18 +421,16 @@ Partial Public Class FormMain
                     Next chan
                 End If
 
-                If port_enabled Then CC_Banks_Get()
                 If port_enabled Then
                     For bank As Integer = 1 To number_custom_scan_banks
-                        If port_enabled Then Custom_Bank_Get(bank)
+                        If port_enabled Then Custom_Scan_Banks_Get_Settings(bank)
                     Next bank
                     Set_Custom_Bank_Tool_Tips()
                 End If
                 If port_enabled Then Lockout_Freqs_Get()
-                If port_enabled Then Store_CC_Get()
-                If port_enabled Then TimeDateGet()
+                If port_enabled Then Timer_Clock_Action()
                 If bc125at Then
-                    If port_enabled Then Get_Global_Alerts()
+                    If port_enabled Then Weather_Settings_Get()
                 End If
                 ' UNLOCK is sent even when the port dropped part way through the reads.
                 Program_Mode("UNLOCK")
@@ -539,7 +531,7 @@ Partial Public Class FormMain
             If RC_OK(response, cmd) Then
                 ' Skips the 3-letter command and its comma, e.g. "MDL,ABC" gives "ABC".
                 model = Mid(response, 5)
-                Model_Check()
+                Model_Get_Config()
             End If
         Else
         End If

@@ -915,7 +915,7 @@ Partial Public Class FormMain
 
                 ' good response
                 cc_settings = Mid(out_recv_cmd, 5)
-                Close_Call_Settings_Display()
+                Close_Call_Settings_Set()
 
             End If
 
@@ -1038,7 +1038,7 @@ Partial Public Class FormMain
                 cc_settings = ss_end_val
 
                 ' update panel
-                Close_Call_Settings_Display()
+                Close_Call_Settings_Set()
 
             End If
 
@@ -1049,7 +1049,7 @@ Partial Public Class FormMain
             cc_settings = ss_end_val
 
             ' update panel
-            Close_Call_Settings_Display()
+            Close_Call_Settings_Set()
 
         End If
 

@@ -55,4 +55,26 @@ Partial Class FormMain
     Friend WithEvents CommentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Scan125HomePageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ButtonStepEdit As Button
+    Friend WithEvents ButelRTSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveRSFFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadRSFFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SupportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonLogCurrent As System.Windows.Forms.Button
+    Friend WithEvents ButtonNotepadViewEdit As System.Windows.Forms.Button
+    Friend WithEvents ButtonPlaySaved As System.Windows.Forms.Button
+    Friend WithEvents ButtonPause As System.Windows.Forms.Button
+    Friend WithEvents ButtonPlay As System.Windows.Forms.Button
+    Friend WithEvents ButtonStop As System.Windows.Forms.Button
+    Friend WithEvents ButtonRecord As System.Windows.Forms.Button
+    Friend WithEvents ButtonCCBank As System.Windows.Forms.Button
+    Friend WithEvents LabelAudioFile As System.Windows.Forms.Label
+    Friend WithEvents LabelAudioStatus As System.Windows.Forms.Label
+    Friend WithEvents LabelStatusIntervalSetting As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxCCBank As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxRecAuto As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxAScan As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxASrch As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxASvc As System.Windows.Forms.CheckBox
+    Friend WithEvents TimerBatMeterSplash As System.Windows.Forms.Timer
 End Class

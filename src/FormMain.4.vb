@@ -960,7 +960,7 @@ Partial Public Class FormMain
 
                 ' After a successful reset, every setting is read back so the controls match the
                 ' device again.
-                Read_Scanner_Settings()
+                SyncScanner()
 
             End If
 

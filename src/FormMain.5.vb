@@ -687,13 +687,12 @@ Partial Public Class FormMain
             log_data_flag = False
         End If
 
-        LogWarningsSave(runlog_warn_size)
-        CSV_File_write_all()
-        Close_FreqCtlSch_SQL_DataBases()
+        RunLog(runlog_warn_size)
+        Ini_Data_Write()
         Notepad_Data_Write()
 
         If ftp_html_file_enable = True Then
-            FTP_HTML_File(False, True)
+            ftp_html(False, True)
         End If
 
         ' Errors from closing the port are ignored so the rest of the shutdown still runs.
@@ -709,7 +708,7 @@ Partial Public Class FormMain
         If g IsNot Nothing Then g.Dispose()
 
         If auto_wav_delete_enabled = True Then
-            DeleteWAVfilesBefore()
+            AutoDeleteWAV_Files_Main()
         End If
 
         ' WriteLog clears log_data_force after each entry, which is why it is set again before the

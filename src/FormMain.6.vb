@@ -29,8 +29,8 @@ Partial Public Class FormMain
         ' Open port
         port_name = port
 
-        ' The port is opened and probed only after SendCommand_Port_Rename succeeds.
-        return_func = SendCommand_Port_Rename(port)
+        ' The port is opened and probed only after SerialPort_Setup succeeds.
+        return_func = SerialPort_Setup(port)
         If return_func = True Then
             return_func = SerialPort_Open(port)
             If return_func = True Then
@@ -369,7 +369,7 @@ ExitSend:
             Return
         End If
 
-        Bat_Meter_Voltage()
+        Battery_Voltage_Get()
 
         ' The first four characters of the converted voltage are shown. For example 3.851 displays
         ' as "3.85V" and 12.34 as "12.3V".
@@ -377,7 +377,7 @@ ExitSend:
 
         Return
     End Sub
-    Private Sub TimerBatMeterClose(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TimerBatMeterClose(ByVal sender As Object, ByVal e As EventArgs) Handles TimerBatMeterSplash.Tick
         '
         ' Closes Battery Meter Voltage Dialog- if open
         '
@@ -405,7 +405,7 @@ ExitSend:
             Return
         End If
 
-        Check_Reg_Loc()
+        Make_Mi()
         Dim locstr As String = cGroupMainBackGround
 
         ' While the registration dialog is open the check is skipped, so a second dialog is never
@@ -587,7 +587,7 @@ ExitSend:
         '
         ' Refresh Combo List on Click
         '
-        bvc_ComboBoxComPorts_MouseClick()
+        SerialPort_Get_PortList()
 
     End Sub
     Private Sub ButtonPortRefresh_Click(sender As Object, e As EventArgs) Handles ButtonPortRefresh.Click
@@ -595,7 +595,7 @@ ExitSend:
         ' Refresh Combo List on Click
         ' Try All Ports
         '
-        bvc_ComboBoxComPorts_MouseClick()
+        SerialPort_Get_PortList()
         SerialPort_Try_Ports()
 
         Return
@@ -643,7 +643,7 @@ ExitSend:
             ButtonMute.Text = "Off"    ' reflect mute state in mute button
         End If
 
-        CTL_Volume(CType(nn, String))
+        Volume_Set(CType(nn, String))
         Move_Reg_Loc()
 
         Return
@@ -667,7 +667,7 @@ ExitSend:
             ButtonMute.Text = "Off"    ' reflect mute state in mute button
         End If
 
-        CTL_Volume(CType(nn, String))
+        Volume_Set(CType(nn, String))
         Move_Reg_Loc()
 
         Return
@@ -691,7 +691,7 @@ ExitSend:
             ButtonSquelchOnOff.Text = "Off"    ' reflect mute state in squelch button
         End If
 
-        CTL_Squelch(CType(nn, String))
+        Squelch_Set(CType(nn, String))
 
         Return
     End Sub
@@ -701,7 +701,7 @@ ExitSend:
         '
         Dim nn As Integer = 0
         nn = TrackBarContrast.Value
-        CTL_Contrast(CType(nn, String))
+        Contrast_Set(CType(nn, String))
 
         Return
 
@@ -714,7 +714,7 @@ ExitSend:
         nnstr = CType(TrackBarBacklight.Value, String)
         ' The slider value passes through Backlight_Hex before it is sent.
         nnstr = Backlight_Hex(nnstr)
-        CTL_Backlight(nnstr)
+        Backlight_Set(nnstr)
 
         Return
 
@@ -725,7 +725,7 @@ ExitSend:
         '
         Dim nn As Integer = 0
         nn = TrackBarBattery.Value
-        CTL_Battery_Level(CType(nn, String))
+        Battery_Set(CType(nn, String))
         Return
 
     End Sub

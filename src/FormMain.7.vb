@@ -83,9 +83,9 @@ Partial Public Class FormMain
                             Case Mid(bytes, 1, 18) = "ini_log_data_flag="
                                 If (String.Compare(Mid(bytes, 19), "True", True) = 0) Then log_data_flag = True Else log_data_flag = False
                             Case Mid(bytes, 1, 23) = "ini_runlog_delete_flag="
-                                ' Run_Log_Delete runs during the parse, so the run log is cleared
+                                ' RunLogDelete runs during the parse, so the run log is cleared
                                 ' at every startup while this flag is True.
-                                If (String.Compare(Mid(bytes, 24), "True", True) = 0) Then runlog_delete_flag = True : Run_Log_Delete() Else runlog_delete_flag = False
+                                If (String.Compare(Mid(bytes, 24), "True", True) = 0) Then runlog_delete_flag = True : RunLogDelete() Else runlog_delete_flag = False
                             Case Mid(bytes, 1, 21) = "ini_runlog_warn_size="
                                 runlog_warn_size = CInt(Mid(bytes, 22))
                                 ' Zero counts as unset and gives 4. Negative values are kept.
@@ -240,9 +240,9 @@ Partial Public Class FormMain
                             Case Mid(bytes, 1, 19) = "ini_ftp_html_f1_px="
                                 ftp_html_f1_px = Mid(bytes, 20)
                             Case Mid(bytes, 1, 25) = "ini_ftp_html_back_colour="
-                                ftp_html_back_colour = input_a_colour(Mid(bytes, 26))
+                                ftp_html_back_colour = Icell(Mid(bytes, 26))
                             Case Mid(bytes, 1, 25) = "ini_ftp_html_fore_colour="
-                                ftp_html_fore_colour = input_a_colour(Mid(bytes, 26))
+                                ftp_html_fore_colour = Icell(Mid(bytes, 26))
                             Case Mid(bytes, 1, 20) = "ini_bat_meter_pos_x="
                                 bat_meter_pos_x = Val(Mid(bytes, 21))
                             Case Mid(bytes, 1, 20) = "ini_bat_meter_pos_y="
@@ -354,120 +354,120 @@ Partial Public Class FormMain
                                 End If
 
                             Case Mid(bytes, 1, 8) = "ini_cMe="
-                                cMe = input_a_colour(Mid(bytes, 9))
+                                cMe = Icell(Mid(bytes, 9))
                                 ' Each colour is applied to its control as soon as its record is
                                 ' read, so a colour line takes effect even if later records fail.
                                 Me.BackColor = cMe
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupMainBackGround="
                                 ' This value is kept as raw text, is not passed through
-                                ' input_a_colour and is applied to no control here.
+                                ' Icell and is applied to no control here.
                                 cGroupMainBackGround = Mid(bytes, 26)
 
 
                             Case Mid(bytes, 1, 19) = "ini_cMenuStripMain="
-                                cMenuStripMain = input_a_colour(Mid(bytes, 20))
+                                cMenuStripMain = Icell(Mid(bytes, 20))
                                 MenuStripMain.BackColor = cMenuStripMain
 
                             Case Mid(bytes, 1, 22) = "ini_cGroupBoxControls="
-                                cGroupBoxControls = input_a_colour(Mid(bytes, 23))
+                                cGroupBoxControls = Icell(Mid(bytes, 23))
                                 GroupBoxControls.BackColor = cGroupBoxControls
 
                             Case Mid(bytes, 1, 28) = "ini_cGroupBoxPowerResetRead="
-                                cGroupBoxPowerResetRead = input_a_colour(Mid(bytes, 29))
+                                cGroupBoxPowerResetRead = Icell(Mid(bytes, 29))
                                 GroupBoxPowerResetRead.BackColor = cGroupBoxPowerResetRead
 
                             Case Mid(bytes, 1, 22) = "ini_cGroupBoxBandPlan="
-                                cGroupBoxBandPlan = input_a_colour(Mid(bytes, 23))
+                                cGroupBoxBandPlan = Icell(Mid(bytes, 23))
                                 GroupBoxBandPlan.BackColor = cGroupBoxBandPlan
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxPriorityMode="
-                                cGroupBoxPriorityMode = input_a_colour(Mid(bytes, 27))
+                                cGroupBoxPriorityMode = Icell(Mid(bytes, 27))
                                 GroupBoxPriorityMode.BackColor = cGroupBoxPriorityMode
 
                             Case Mid(bytes, 1, 29) = "ini_cGroupBoxSearchCloseCall="
-                                cGroupBoxSearchCloseCall = input_a_colour(Mid(bytes, 30))
+                                cGroupBoxSearchCloseCall = Icell(Mid(bytes, 30))
                                 GroupBoxSearchCloseCall.BackColor = cGroupBoxSearchCloseCall
 
                             Case Mid(bytes, 1, 28) = "ini_cGroupBoxGlobalLockouts="
-                                cGroupBoxGlobalLockouts = input_a_colour(Mid(bytes, 29))
+                                cGroupBoxGlobalLockouts = Icell(Mid(bytes, 29))
                                 GroupBoxGlobalLockouts.BackColor = cGroupBoxGlobalLockouts
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxWeather="
-                                cGroupBoxWeather = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxWeather = Icell(Mid(bytes, 22))
                                 GroupBoxWeather.BackColor = cGroupBoxWeather
 
                             ' This key has no "c" after "ini_", unlike most colour keys, and the
                             ' file must spell it exactly this way. The same holds for the CCMode
                             ' and CCAlert keys.
                             Case Mid(bytes, 1, 22) = "ini_GroupBoxCloseCall="
-                                cGroupBoxCloseCall = input_a_colour(Mid(bytes, 23))
+                                cGroupBoxCloseCall = Icell(Mid(bytes, 23))
                                 GroupBoxCloseCall.BackColor = cGroupBoxCloseCall
 
                             Case Mid(bytes, 1, 19) = "ini_GroupBoxCCMode="
-                                cGroupBoxCCMode = input_a_colour(Mid(bytes, 20))
+                                cGroupBoxCCMode = Icell(Mid(bytes, 20))
                                 GroupBoxCCMode.BackColor = cGroupBoxCCMode
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxCCBands="
-                                cGroupBoxCCBands = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxCCBands = Icell(Mid(bytes, 22))
                                 GroupBoxCCBands.BackColor = cGroupBoxCCBands
 
                             Case Mid(bytes, 1, 20) = "ini_GroupBoxCCAlert="
-                                cGroupBoxCCAlert = input_a_colour(Mid(bytes, 21))
+                                cGroupBoxCCAlert = Icell(Mid(bytes, 21))
                                 GroupBoxCCAlert.BackColor = cGroupBoxCCAlert
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxCCLockout="
-                                cGroupBoxCCLockout = input_a_colour(Mid(bytes, 24))
+                                cGroupBoxCCLockout = Icell(Mid(bytes, 24))
                                 GroupBoxCCLockout.BackColor = cGroupBoxCCLockout
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxScanner="
-                                cGroupBoxScanner = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxScanner = Icell(Mid(bytes, 22))
                                 ' The cGroupBoxScanner colour is applied to
                                 ' GroupBoxScannerVirtual.
                                 GroupBoxScannerVirtual.BackColor = cGroupBoxScanner
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxDisplay="
-                                cGroupBoxDisplay = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxDisplay = Icell(Mid(bytes, 22))
                                 GroupBoxDisplay.BackColor = cGroupBoxDisplay
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxBearcat="
-                                cGroupBoxBearcat = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxBearcat = Icell(Mid(bytes, 22))
                                 GroupBoxBearcat.BackColor = cGroupBoxBearcat
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupBoxScanButtons="
-                                cGroupBoxScanButtons = input_a_colour(Mid(bytes, 26))
+                                cGroupBoxScanButtons = Icell(Mid(bytes, 26))
                                 GroupBoxScanButtons.BackColor = cGroupBoxScanButtons
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxScanControls="
-                                cGroupBoxScanControls = input_a_colour(Mid(bytes, 27))
+                                cGroupBoxScanControls = Icell(Mid(bytes, 27))
                                 GroupBoxScanControls.BackColor = cGroupBoxScanControls
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxScanBanks="
-                                cGroupBoxScanBanks = input_a_colour(Mid(bytes, 24))
+                                cGroupBoxScanBanks = Icell(Mid(bytes, 24))
                                 GroupBoxScanBanks.BackColor = cGroupBoxScanBanks
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupBoxSearchBanks="
-                                cGroupBoxSearchBanks = input_a_colour(Mid(bytes, 26))
+                                cGroupBoxSearchBanks = Icell(Mid(bytes, 26))
                                 GroupBoxSearchBanks.BackColor = cGroupBoxSearchBanks
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxServiceBanks="
-                                cGroupBoxServiceBanks = input_a_colour(Mid(bytes, 27))
+                                cGroupBoxServiceBanks = Icell(Mid(bytes, 27))
                                 GroupBoxServiceBanks.BackColor = cGroupBoxServiceBanks
 
                             Case Mid(bytes, 1, 19) = "ini_cGroupBoxClock="
-                                cGroupBoxClock = input_a_colour(Mid(bytes, 20))
+                                cGroupBoxClock = Icell(Mid(bytes, 20))
                                 GroupBoxClock.BackColor = cGroupBoxClock
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxBandStepMode="
-                                cGroupBoxBandStepMode = input_a_colour(Mid(bytes, 27))
+                                cGroupBoxBandStepMode = Icell(Mid(bytes, 27))
                                 GroupBoxBandStepMode.BackColor = cGroupBoxBandStepMode
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxNotepad="
-                                cGroupBoxNotepad = input_a_colour(Mid(bytes, 22))
+                                cGroupBoxNotepad = Icell(Mid(bytes, 22))
                                 GroupBoxNotepad.BackColor = cGroupBoxNotepad
 
                             Case Mid(bytes, 1, 20) = "ini_cGroupBoxRecord="
-                                cGroupBoxRecord = input_a_colour(Mid(bytes, 21))
+                                cGroupBoxRecord = Icell(Mid(bytes, 21))
                                 GroupBoxRecord.BackColor = cGroupBoxRecord
 
 

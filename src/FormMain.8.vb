@@ -238,18 +238,17 @@ Partial Public Class FormMain
             ' cleared, and nothing here turns it back on. Something else must set
             ' scanner_status_allowed again after the reset.
             scanner_status_allowed = False
-            ' The channel, search, band and lockout windows are closed before Clear_Data, so none
+            ' The channel, search, band and lockout windows are closed before Reset_Scanner, so none
             ' of them is still showing records that are about to be cleared and read again.
             FormScanChannels.Close()                                                                    ' close all channel and search workspace windows    ' MOD V2.2.6
             FormCustomSearch.Close()
             FormBandSettings.Close()
             FormGlobalLockouts.Close()
-            CB_Enabled()                                                                                ' enable channel search button change               ' MOD V1.7.7
-            Clear_Data()                                                                                ' clear the data records
+            Reset_Scanner()                                                                                ' clear the data records
             ' Service search and global lockout data are read back from the scanner only after the
             ' local records are cleared.
-            Read_Service_Search()                                                                       ' read service search
-            Read_Global_Lockouts()                                                                      ' read global lockout data
+            Service_Banks_Get()                                                                       ' read service search
+            Lockout_Freqs_Get()                                                                      ' read global lockout data
         End If
         ' The cursor is restored whether or not the reset ran.
         Me.Cursor = Cursors.Default
@@ -262,22 +261,22 @@ Partial Public Class FormMain
         ' CheckedChanged fires both on the button being cleared and on the one being set. Only the
         ' newly checked button writes, so one user click sends one command: 0 off, 1 scan, 2 plus,
         ' 3 DND in the handlers below.
-        If RadioButtonPriOff.Checked Then Write_Pri_Mode("0")
+        If RadioButtonPriOff.Checked Then Priority_Mode_Set_Plan("0")
     End Sub
 
     Private Sub RadioButtonPriScan_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPriScan.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub ' MOD V1.8.4
-        If RadioButtonPriScan.Checked Then Write_Pri_Mode("1")
+        If RadioButtonPriScan.Checked Then Priority_Mode_Set_Plan("1")
     End Sub
 
     Private Sub RadioButtonPriPlus_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPriPlus.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub ' MOD V1.8.4
-        If RadioButtonPriPlus.Checked Then Write_Pri_Mode("2")
+        If RadioButtonPriPlus.Checked Then Priority_Mode_Set_Plan("2")
     End Sub
 
     Private Sub RadioButtonPriDND_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButtonPriDND.CheckedChanged
         If scanner_sync Or scanner_load Then Exit Sub ' MOD V1.8.4
-        If RadioButtonPriDND.Checked Then Write_Pri_Mode("3")
+        If RadioButtonPriDND.Checked Then Priority_Mode_Set_Plan("3")
     End Sub
 
     ''' <summary>
@@ -297,7 +296,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 1, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC2.CheckedChanged
@@ -308,7 +307,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 2, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC3.CheckedChanged
@@ -319,7 +318,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 3, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC4.CheckedChanged
@@ -330,7 +329,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 4, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC5.CheckedChanged
@@ -341,7 +340,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 5, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC6.CheckedChanged
@@ -352,7 +351,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 6, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     Private Sub CheckBoxSVC7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSVC7.CheckedChanged
@@ -363,7 +362,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_service_banks, 7, 1) = "1"
         End If
-        Write_Service_Search(temp_service_banks)
+        Service_Banks_Set(temp_service_banks)
     End Sub
 
     ''' <summary>
@@ -381,7 +380,7 @@ Partial Public Class FormMain
             Else
                 Mid$(temp_service_banks, 8, 1) = "1"
             End If
-            Write_Service_Search(temp_service_banks)
+            Service_Banks_Set(temp_service_banks)
         End If
         If ubc126at Then
             If scanner_sync Or scanner_load Then Exit Sub ' MOD V1.8.4
@@ -390,7 +389,7 @@ Partial Public Class FormMain
             Else
                 Mid$(temp_service_banks, 8, 1) = "1"
             End If
-            Write_Service_Search(temp_service_banks)
+            Service_Banks_Set(temp_service_banks)
         End If
     End Sub
 
@@ -406,7 +405,7 @@ Partial Public Class FormMain
             Else
                 Mid$(temp_service_banks, 9, 1) = "1"
             End If
-            Write_Service_Search(temp_service_banks)
+            Service_Banks_Set(temp_service_banks)
         End If
         If ubc126at Then                                                                    ' MOD V1.6.6
             If scanner_sync Or scanner_load Then Exit Sub ' MOD V1.8.4
@@ -415,7 +414,7 @@ Partial Public Class FormMain
             Else
                 Mid$(temp_service_banks, 9, 1) = "1"
             End If
-            Write_Service_Search(temp_service_banks)
+            Service_Banks_Set(temp_service_banks)
         End If
     End Sub
 
@@ -431,7 +430,7 @@ Partial Public Class FormMain
             Else
                 Mid$(temp_service_banks, 10, 1) = "1"
             End If
-            Write_Service_Search(temp_service_banks)
+            Service_Banks_Set(temp_service_banks)
         End If
     End Sub
 
@@ -450,7 +449,7 @@ Partial Public Class FormMain
         End If
         ' The whole edited string is sent, so the other banks are sent back as they stood in
         ' scan_banks when the box was clicked.
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
     Private Sub CheckBoxSB2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSB2.CheckedChanged
@@ -461,7 +460,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_scan_banks, 2, 1) = "1"
         End If
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
     Private Sub CheckBoxSB3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxSB3.CheckedChanged
@@ -472,7 +471,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_scan_banks, 3, 1) = "1"
         End If
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
     Private Sub CheckBoxSB4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxSB4.CheckedChanged
@@ -483,7 +482,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_scan_banks, 4, 1) = "1"
         End If
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
     Private Sub CheckBoxSB5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxSB5.CheckedChanged
@@ -494,7 +493,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_scan_banks, 5, 1) = "1"
         End If
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
     Private Sub CheckBoxSB6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxSB6.CheckedChanged
@@ -505,7 +504,7 @@ Partial Public Class FormMain
         Else
             Mid$(temp_scan_banks, 6, 1) = "1"
         End If
-        Write_Scan_Bank(temp_scan_banks)
+        Scan_Banks_Set(temp_scan_banks)
     End Sub
 
 End Class

@@ -13,7 +13,7 @@ Partial Public Class FormMain
 
     Private Sub CheckBoxSB7_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxSB7.CheckedChanged
         ' Scan bank 7 is character 7 of scan_banks, counting from 1. Only that character is
-        ' changed, and the whole string goes to gn, so the other positions are sent as they stand.
+        ' changed, and the whole string goes to Scan_Banks_Set, so the other positions are sent as they stand.
         Dim cad As String
         cad = scan_banks
 
@@ -30,7 +30,7 @@ Partial Public Class FormMain
             Mid(cad, 7, 1) = "1"
         End If
 
-        gn(cad)
+        Scan_Banks_Set(cad)
     End Sub
 
     ''' <summary>
@@ -48,7 +48,7 @@ Partial Public Class FormMain
             Mid(cad, 8, 1) = "1"
         End If
 
-        gn(cad)
+        Scan_Banks_Set(cad)
     End Sub
 
     ''' <summary>
@@ -66,7 +66,7 @@ Partial Public Class FormMain
             Mid(cad, 9, 1) = "1"
         End If
 
-        gn(cad)
+        Scan_Banks_Set(cad)
     End Sub
 
     ''' <summary>
@@ -84,14 +84,14 @@ Partial Public Class FormMain
             Mid(cad, 10, 1) = "1"
         End If
 
-        gn(cad)
+        Scan_Banks_Set(cad)
     End Sub
 
     'CUSTOM SCAN BANKS
 
     Private Sub CheckBoxCSB1_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB1.CheckedChanged
-        ' Custom scan bank n is character n of custom_scan_banks, and the result goes to gj, not
-        ' gn. The flag is inverted here too: ticked writes "0", unticked writes "1".
+        ' Custom scan bank n is character n of custom_scan_banks, and the result goes to Custom_Scan_Banks_Set, not
+        ' Scan_Banks_Set. The flag is inverted here too: ticked writes "0", unticked writes "1".
         Dim cad As String
         cad = custom_scan_banks
 
@@ -105,7 +105,7 @@ Partial Public Class FormMain
             Mid(cad, 1, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB2_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB2.CheckedChanged
@@ -120,7 +120,7 @@ Partial Public Class FormMain
             Mid(cad, 2, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB3_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB3.CheckedChanged
@@ -135,7 +135,7 @@ Partial Public Class FormMain
             Mid(cad, 3, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB4_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB4.CheckedChanged
@@ -150,7 +150,7 @@ Partial Public Class FormMain
             Mid(cad, 4, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB5_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB5.CheckedChanged
@@ -165,7 +165,7 @@ Partial Public Class FormMain
             Mid(cad, 5, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB6_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB6.CheckedChanged
@@ -180,7 +180,7 @@ Partial Public Class FormMain
             Mid(cad, 6, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB7_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB7.CheckedChanged
@@ -195,7 +195,7 @@ Partial Public Class FormMain
             Mid(cad, 7, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB8_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB8.CheckedChanged
@@ -210,7 +210,7 @@ Partial Public Class FormMain
             Mid(cad, 8, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB9_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB9.CheckedChanged
@@ -225,7 +225,7 @@ Partial Public Class FormMain
             Mid(cad, 9, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub CheckBoxCSB10_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckBoxCSB10.CheckedChanged
@@ -242,7 +242,7 @@ Partial Public Class FormMain
             Mid(cad, 10, 1) = "1"
         End If
 
-        gj(cad)
+        Custom_Scan_Banks_Set(cad)
     End Sub
 
     Private Sub ButtonEditCustomScan_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles ButtonEditCustomScan.Click

@@ -245,7 +245,7 @@ Partial Public Class FormMain
 
     Public Const notepad_warn_size As Integer = 5
 
-    Public notepad_text As String
+    Public notepad_text As String = ""
     Public notepad_auto_log As Boolean
     Public notepad_gmt_log As Boolean
     Public notepad_time As String
@@ -727,9 +727,9 @@ Partial Public Class FormMain
     Public record_device_info As BASS_DEVICEINFO
 
     ''' <summary>
-    ''' Nothing until created with New, so Add or Count before then throws NullReferenceException.
+    ''' Filled by GetRecordSources, one entry per recording device.
     ''' </summary>
-    Public record_device_list As List(Of BASS_DEVICEINFO)
+    Public record_device_list As New List(Of BASS_DEVICEINFO)
 
     Public record_device_count As Integer
     Public record_device_name As String
@@ -737,7 +737,7 @@ Partial Public Class FormMain
 
     Public filename_head As String
     Public filename_tail As String
-    Public filename_extension As String
+    Public filename_extension As String = ".wav"
 
     Dim w As WaveWriter
     ''' <summary>

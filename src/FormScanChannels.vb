@@ -683,7 +683,7 @@ Partial Public Class FormScanChannels
             MsgBox("No Channels Selected To Delete", MsgBoxStyle.Exclamation, FormMain.app_name & " - Select Error")
             Exit Sub
         End If
-        DialogDeleteScanChannel.ShowDialog()      ' Delete Channel CONFIRM DIALOG
+        DialogDeleteChannel.ShowDialog()      ' Delete Channel CONFIRM DIALOG
         If FormMain.delete_channel_flag = False Then
             Exit Sub
         End If
