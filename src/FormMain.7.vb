@@ -397,23 +397,20 @@ Partial Public Class FormMain
                                 cGroupBoxWeather = Icell(Mid(bytes, 22))
                                 GroupBoxWeather.BackColor = cGroupBoxWeather
 
-                            ' This key has no "c" after "ini_", unlike most colour keys, and the
-                            ' file must spell it exactly this way. The same holds for the CCMode
-                            ' and CCAlert keys.
-                            Case Mid(bytes, 1, 22) = "ini_GroupBoxCloseCall="
-                                cGroupBoxCloseCall = Icell(Mid(bytes, 23))
+                            Case Mid(bytes, 1, 23) = "ini_cGroupBoxCloseCall="
+                                cGroupBoxCloseCall = Icell(Mid(bytes, 24))
                                 GroupBoxCloseCall.BackColor = cGroupBoxCloseCall
 
-                            Case Mid(bytes, 1, 19) = "ini_GroupBoxCCMode="
-                                cGroupBoxCCMode = Icell(Mid(bytes, 20))
+                            Case Mid(bytes, 1, 20) = "ini_cGroupBoxCCMode="
+                                cGroupBoxCCMode = Icell(Mid(bytes, 21))
                                 GroupBoxCCMode.BackColor = cGroupBoxCCMode
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxCCBands="
                                 cGroupBoxCCBands = Icell(Mid(bytes, 22))
                                 GroupBoxCCBands.BackColor = cGroupBoxCCBands
 
-                            Case Mid(bytes, 1, 20) = "ini_GroupBoxCCAlert="
-                                cGroupBoxCCAlert = Icell(Mid(bytes, 21))
+                            Case Mid(bytes, 1, 21) = "ini_cGroupBoxCCAlert="
+                                cGroupBoxCCAlert = Icell(Mid(bytes, 22))
                                 GroupBoxCCAlert.BackColor = cGroupBoxCCAlert
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxCCLockout="
@@ -453,6 +450,10 @@ Partial Public Class FormMain
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxServiceBanks="
                                 cGroupBoxServiceBanks = Icell(Mid(bytes, 27))
                                 GroupBoxServiceBanks.BackColor = cGroupBoxServiceBanks
+
+                            Case Mid(bytes, 1, 21) = "ini_cGroupBoxComPort="
+                                cGroupBoxComPort = Icell(Mid(bytes, 22))
+                                GroupBoxComPort.BackColor = cGroupBoxComPort
 
                             Case Mid(bytes, 1, 19) = "ini_cGroupBoxClock="
                                 cGroupBoxClock = Icell(Mid(bytes, 20))

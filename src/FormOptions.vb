@@ -76,4 +76,10 @@ Public Class FormOptions
         Me.Close()
     End Sub
 
+    ' The user's close only hides the form: FormMain fills the recording input list once at start
+    ' and locks the recording boxes while a file is open, and a new form would lose both.
+    Private Sub FormOptions_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True : Me.Hide()
+    End Sub
+
 End Class

@@ -66,7 +66,7 @@ Namespace Un4seen.Bass
 
         Private Sub Run()
             ' 20 ms periods, as a sound card delivers them.
-            Dim bytes As Integer = Freq \ 50 * Chans * If(IsFloat, 4, 2)
+            Dim bytes As Integer = (Freq \ 50) * Chans * If(IsFloat, 4, 2)
             Dim buffer As IntPtr = Marshal.AllocHGlobal(bytes)
             Try
                 Marshal.Copy(New Byte(bytes - 1) {}, 0, buffer, bytes)

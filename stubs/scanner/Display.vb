@@ -383,7 +383,8 @@ Partial Public Class Scanner
     End Function
 
     ''' <summary>GLG,freq,mod,att,tone,name1,name2,name3,squelch,mute,-,channel. Nothing is ever
-    ''' received, so squelch is 0 and mute 1; while scanning the tuning fields are empty.</summary>
+    ''' received, so squelch is 0 and mute 1, unless squelch level 0 holds it open (squelch 1, mute
+    ''' 0) on what is held; while scanning the tuning fields are empty.</summary>
     Private Function Reception() As String
         Dim g As String() = {"GLG", "", "", "", "", "", "", "", "0", "1", "", ""}
         If ccRegister > 0 Then
@@ -395,6 +396,7 @@ Partial Public Class Scanner
         ElseIf held Then
             g(1) = holdFreq : g(2) = Modulation(holdFreq, holdMod) : g(3) = "0" : g(4) = "0"
         End If
+        If held AndAlso ccRegister = 0 AndAlso settings("SQL") = "0" Then g(8) = "1" : g(9) = "0"
         Return String.Join(",", g)
     End Function
 
