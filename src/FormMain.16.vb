@@ -405,10 +405,10 @@ Partial Public Class FormMain
                     modified_priority_to_save_to_file = scan_banks_pri(channel_number_new)
                     If modified_priority_to_save_to_file = "1" Then modified_priority_to_save_to_file = "On" Else modified_priority_to_save_to_file = "Off"
                     ' Field positions must match the counts in SRFC0: 1 channel within the bank, 2
-                    ' frequency, 3 name, 4 modulation, 8 delay, 9 lockout, 11 priority. The other
+                    ' frequency, 3 name, 4 modulation, 5 tone, 8 delay, 9 lockout, 11 priority. The other
                     ' fields are written empty. The name is written as is, and SRFC0 splits on
                     ' every comma, so a comma in a name shifts all later fields on reload.
-                    e = e & "[C-CHAN]," & channel_number & ",""" & modified_freq_to_save_to_file & """,""" & scan_banks_chan_name(channel_number_new) & """,""" & scan_banks_mod(channel_number_new) & """,""" & """,""" & """,""" & """,""" & scan_banks_delay(channel_number_new) & """,""" & modified_lockout_to_save_to_file & """,""" & """,""" & modified_priority_to_save_to_file &
+                    e = e & "[C-CHAN]," & channel_number & ",""" & modified_freq_to_save_to_file & """,""" & scan_banks_chan_name(channel_number_new) & """,""" & scan_banks_mod(channel_number_new) & """,""" & modified_tone_to_save_to_file & """,""" & """,""" & """,""" & scan_banks_delay(channel_number_new) & """,""" & modified_lockout_to_save_to_file & """,""" & """,""" & modified_priority_to_save_to_file &
                         """,""" & """,""" & """,""" & """,""" & """,""" & """,""" & """,""" &
                         """,""" & """,""" & """,""" & """,""" & """,""" & """,""" & """,""" &
                         """,""" & """,""" & """,""" & """,""" & """,""" & """,""" & """,""" &
