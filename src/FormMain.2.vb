@@ -514,7 +514,11 @@ Partial Public Class FormMain
             log_data_force = True
             WriteLog(error_msg_temp)
             DialogCOMErrorMessage.TextBoxErrorMsg.Text = (error_msg_temp)
+            ' The status poll is held off while the message shows: a poll failing on the same port
+            ' would otherwise open this dialog a second time.
+            scanner_status_allowed = False
             DialogCOMErrorMessage.ShowDialog()
+            scanner_status_allowed = True
         End If
 
     End Function

@@ -65,7 +65,8 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Settings the ini file did not hold get their defaults, and the timers take the intervals.
+    ''' Settings the ini file did not hold get their defaults, the timers take the intervals and the
+    ''' clock shows the time that the start-up entries (notepad, status page) are stamped with.
     ''' </summary>
     Private Sub Initial_Settings_Apply()
         If timer_clock_tick <= 0 Then timer_clock_tick = default_clock_tick
@@ -79,6 +80,7 @@ Partial Public Class FormMain
         TimerStatus.Interval = If(auto_status_tick, auto_timer_status_tick, timer_status_tick)
         TimerBatMeter.Interval = timer_battery_meter_tick
         TimerBatMeterSplash.Interval = timer_bat_meter_splash_tick
+        Timer_Clock_Action()
     End Sub
 
     ''' <summary>

@@ -595,6 +595,7 @@ ExitSend:
         ' Refresh Combo List on Click
         ' Try All Ports
         '
+        SerialPort_Close()
         SerialPort_Get_PortList()
         SerialPort_Try_Ports()
 

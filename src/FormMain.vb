@@ -669,7 +669,7 @@ Partial Public Class FormMain
 
     Public cGroupMainBackGround As String
 
-    Public cMenuStripMain As Color
+    Public cMenuStripMain As Color = SystemColors.ActiveCaption
     Public cGroupBoxControls As Color
     Public cGroupBoxPowerResetRead As Color
     Public cGroupBoxBandPlan As Color
@@ -683,7 +683,7 @@ Partial Public Class FormMain
     Public cGroupBoxCCAlert As Color
     Public cGroupBoxCCLockout As Color
     Public cGroupBoxScanner As Color
-    Public cGroupBoxDisplay As Color
+    Public cGroupBoxDisplay As Color = Color.Orange
     Public cGroupBoxBearcat As Color
     Public cGroupBoxScanButtons As Color
     Public cGroupBoxScanControls As Color

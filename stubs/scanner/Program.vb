@@ -4,15 +4,15 @@
 ' on standard output, with no echo. Every command and reply is appended to a log file at once.
 '
 ' Usage: mono ScannerStandIn.exe <model> <firmware> <logfile>
-'   model     MDL reply: UBC125XLT, BC125AT, UBC126AT or AE125H
+'   model     MDL reply: UBC125XLT, BC125AT, UBC126AT or AE125H; another name answers as the
+'             UBC125XLT does, to try a model the program does not support
 '   firmware  VER reply, e.g. "Version 1.03.01"
 '   logfile   one line per event: "> CMD" received, "< REPLY" sent, "# note"
 Module Program
 
     Function Main(args As String()) As Integer
-        Dim models As String() = {"UBC125XLT", "BC125AT", "UBC126AT", "AE125H"}
-        If args.Length <> 3 OrElse Array.IndexOf(models, args(0)) < 0 Then
-            Console.Error.WriteLine("usage: ScannerStandIn.exe <UBC125XLT|BC125AT|UBC126AT|AE125H> <firmware> <logfile>")
+        If args.Length <> 3 Then
+            Console.Error.WriteLine("usage: ScannerStandIn.exe <UBC125XLT|BC125AT|UBC126AT|AE125H|other> <firmware> <logfile>")
             Return 2
         End If
 
