@@ -414,10 +414,6 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonTLO_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles ButtonTLO.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Left Then
-            ButtonTLO.PerformClick()
-        End If
-
         ' Right click toggles automatic_tlo_flag. The button turns yellow while it is on and
         ' returns to the system colour when it is off.
         If e.Button = Windows.Forms.MouseButtons.Right Then
