@@ -323,10 +323,10 @@ Partial Public Class FormMain
 
     Public function_active As Boolean
 
-    Public battery_charged_voltage As Single
-    Public battery_charged_low_voltage As Single
-    Public battery_charged_mid_voltage As Single
-    Public battery_charged_high_voltage As Single
+    Public battery_charged_voltage As Single = 2.8
+    Public battery_charged_low_voltage As Single = 2
+    Public battery_charged_mid_voltage As Single = 2.5
+    Public battery_charged_high_voltage As Single = 3
 
 
     Public scanner_scanning As Boolean
