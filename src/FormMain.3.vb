@@ -126,8 +126,8 @@ Partial Public Class FormMain
                 RadioButtonBP2.Text = "Canada"
                 ToolTip1.SetToolTip(RadioButtonBP2, "Set Band Plan Canada")
 
-                ' BC125AT Battery = 1 to 14 hours 
-                TrackBarBattery.Maximum = 14 '1 to 14 hours
+                ' BC125AT Battery = 1 to 16, as Battery_Set leaves it uncapped
+                TrackBarBattery.Maximum = 16 '1 to 16
 
                 ' BC125AT AM and FM Ranges
                 ButtonAMFM.Enabled = False
@@ -947,16 +947,17 @@ Partial Public Class FormMain
         s_fld_name = Mid(val, 1, 5)
         s_fld_val = Mid(val, 6)
 
-        ' Only the exact string "MODE:3" turns on close-call-only mode. The bank button changes
-        ' here, before the scanner answers, so it keeps this state even if the command fails. In
-        ' this method cc_only_mode is only ever set to True.
+        ' Only the exact string "MODE:3" turns on close-call-only mode; another mode turns it off,
+        ' and the other fields leave it. The bank button changes here, before the scanner answers,
+        ' so it keeps this state even if the command fails.
         If val = "MODE:3" Then
             ' close call only mode
             cc_only_mode = True
 
             ' disable close call bank button
             ButtonCCBank.Enabled = False
-        Else
+        ElseIf s_fld_name = "MODE:" Then
+            cc_only_mode = False
             ButtonCCBank.Enabled = True
         End If
 
