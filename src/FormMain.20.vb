@@ -75,6 +75,10 @@ Partial Public Class FormMain
         If timer_bat_meter_splash_tick <= 0 Then timer_bat_meter_splash_tick = default_battery_meter_splash_tick
         If runlog_warn_size = 0 Then runlog_warn_size = runlog_default_size
         If sample_frequency <= 0 Then sample_frequency = 44100
+        If big_display_form_size_x <= 200 Then big_display_form_size_x = 200
+        If big_display_form_size_y <= 250 Then big_display_form_size_y = 250
+        If ribbon_display_form_size_x <= 845 Then ribbon_display_form_size_x = 845
+        If ribbon_display_form_size_y <= 62 Then ribbon_display_form_size_y = 62
         TimerClock.Interval = timer_clock_tick
         TimerStatus.Interval = If(auto_status_tick, auto_timer_status_tick, timer_status_tick)
         TimerBatMeter.Interval = timer_battery_meter_tick
@@ -121,10 +125,11 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Backlight slider position 0 to 4 to the scanner's mode, the reverse of Backlight_Select.
+    ''' Backlight slider position 0 to 4 as the hex digit BLT takes; Backlight_Select reads it back
+    ''' (modes should not be sent).
     ''' </summary>
     Private Function Backlight_Hex(ByVal position As String) As String
-        Return Mid("AFSQKYKSAO", CInt(position) * 2 + 1, 2)
+        Return Hex(CInt(position))
     End Function
 
 #End Region

@@ -153,7 +153,7 @@ Partial Public Class Scanner
         Select Case word
             Case "VOL", "SQL" : Return If(a.Length = 2, Number(a(1), 0, 15), Nothing)
             Case "CNT" : Return If(a.Length = 2, Number(a(1), 1, 15), Nothing)
-            Case "BSV" : Return If(a.Length = 2, Number(a(1), 1, 14), Nothing)
+            Case "BSV" : Return If(a.Length = 2, Number(a(1), 1, If(bc125at, 16, 14)), Nothing)
             Case "PRI" : Return If(a.Length = 2, Number(a(1), 0, 3), Nothing)
             Case "WXS" : Return If(a.Length = 2, Number(a(1), 0, 1), Nothing)
             Case "BLT"
