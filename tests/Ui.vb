@@ -10,6 +10,7 @@ Public Module Ui
 
     Private uiThread As Thread
     Private marshal As Control
+    Private stopping As Boolean
 
     ''' <summary>The text of each modal dialog answered, its title first.</summary>
     Public ReadOnly Dialogs As New List(Of String)
@@ -25,7 +26,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Restart()
         If uiThread IsNot Nothing Then
-            marshal.BeginInvoke(Sub() Application.ExitThread())
+            marshal.BeginInvoke(Sub() stopping = True)
             uiThread.Join(5000)
         End If
         Start()
@@ -33,6 +34,7 @@ Public Module Ui
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
+        stopping = False
         uiThread = New Thread(
             Sub()
                 AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
@@ -42,7 +44,13 @@ Public Module Ui
                 AddHandler closer.Tick, AddressOf AnswerDialogs
                 closer.Start()
                 ready.Set()
-                Application.Run()
+                ' Under Mono, Application.ExitThread posts its quit to the first UI thread only, so a
+                ' later thread's Application.Run never ended and its closer answered other threads'
+                ' dialogs; this loop ends on Restart's flag.
+                Do Until stopping
+                    Application.DoEvents()
+                    Thread.Sleep(5)
+                Loop
             End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.IsBackground = True
