@@ -3,7 +3,7 @@ Public Class AudioTests
 
     <Fact>
     Public Sub RecordPauseStopWritesAValidWavFile()
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
         ' The file is named after what the first status poll reads.
         Assert.True(Ui.WaitFor(Function() Main.current_channel IsNot Nothing))
         Dim clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
@@ -31,7 +31,7 @@ Public Class AudioTests
 
     <Fact>
     Public Sub AutoSplitStartsANewFileForANewFrequencyWhileTheSquelchIsOpen()
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
         Dim first As String = Nothing, second As String = Nothing, rate As Integer
         Ui.Run(Sub()
                    Main.CheckBoxAutoSplit.Checked = True

@@ -7,7 +7,7 @@ Public Class ConnectTests
     Public Sub StartFindsTheScannerOnCom1AndReadsIt()
         If Program.IsRunning() Then Program.Close()
         Dim log As Long = New FileInfo("scanner.log").Length
-        StartupTests.Running()
+        Program.Running()
         Ui.Run(Sub()
                    Assert.Contains("Model: UBC125XLT    Firmware: Version 1.03.01", Main.Text)
                    Assert.Equal("COM1 115200", Main.TextBoxPort.Text)
@@ -19,7 +19,7 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub ReadButtonShowsWhatChangedOnTheScanner()
-        StartupTests.Running()
+        Program.Running()
         Ui.Run(Sub()
                    Dim volume As Integer = Main.TrackBarVolume.Value
                    Main.SendCommand("VOL," & (volume + 1) Mod 16)
@@ -31,7 +31,7 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub RefreshThenPickCom1Connects()
-        StartupTests.Running()
+        Program.Running()
         Dim dialogs As Integer = Ui.Dialogs.Count
         Ui.Run(Sub()
                    Main.ButtonPortRefresh.PerformClick()
@@ -46,7 +46,7 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub DisplayFollowsTheStatusPoll()
-        StartupTests.Running()
+        Program.Running()
         Ui.Run(Sub() Main.ButtonScanBanks.PerformClick())
         Assert.True(Ui.WaitFor(Function() Main.TextBoxDispLine2.Text.StartsWith("Scan") AndAlso Not Main.TextBoxDispLine1.Text.Contains("Hold")))
         Ui.Run(Sub() Main.ButtonHold.PerformClick())
@@ -57,7 +57,7 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub PortWithoutScannerOrWithAnUnsupportedModelEndsInTheProgramsMessage()
-        StartupTests.Running()
+        Program.Running()
         Dim silent As Process = Line("COM7", """SYSTEM:cat >/dev/null""")
         Dim other As Process = Line("COM8", "EXEC:""mono scanner/ScannerStandIn.exe BC75XLT V1 scanner-other.log""")
         Dim dialogs As Integer = Ui.Dialogs.Count
@@ -88,7 +88,7 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub RcOkFailsOnErrNgAnEmptyReplyAndAnotherCommandsReply()
-        StartupTests.Running()
+        Program.Running()
         Dim dialogs As Integer = Ui.Dialogs.Count
         Ui.Run(Sub()
                    For Each check As String() In {({"ERR", "VOL", "100"}), ({"VOL,ERR", "VOL", "101"}), ({"CIN,NG", "CIN", "102"}), ({"", "SQL", "103"}), ({"SQL,5", "VOL", "104"})}

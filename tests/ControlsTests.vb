@@ -34,10 +34,6 @@ Public Class ControlsTests
         Main.scanner_load = False
     End Sub
 
-    Private Shared Sub Running()
-        If Not Program.IsRunning() Then Program.Start()
-    End Sub
-
     Private Shared Sub ReadScanner()
         Ui.Run(Sub() Main.ButtonReadScanner.PerformClick())
     End Sub

@@ -11,7 +11,7 @@ Public Class DataFileTests
 
     Public Sub New()
         Directory.CreateDirectory(folder)
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
     End Sub
 
     <Fact>

@@ -5,7 +5,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub ColourChangesAndTheirResetSurviveTheSettingsFile()
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
         Dim boxes As String() = {"GroupBoxCloseCall", "GroupBoxCCMode", "GroupBoxCCAlert", "GroupBoxComPort"}
         Ui.Run(Sub()
                    Main.ColorDialog1.Color = Color.Red

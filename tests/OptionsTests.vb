@@ -3,7 +3,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub ChangedOptionReachesFormMainAndSurvivesIniWriteThenRead()
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
         Ui.Run(Sub()
                    Main.ToolStripMenuItemOptions.PerformClick()
                    Dim options As FormOptions = My.MyProject.Forms.FormOptions
@@ -26,7 +26,7 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub ClosedOptionsOpenAgainWithTheRecordingInputs()
-        If Not Program.IsRunning() Then Program.Start()
+        Program.Running()
         Ui.Run(Sub()
                    Main.ToolStripMenuItemOptions.PerformClick()
                    My.MyProject.Forms.FormOptions.ButtonClose.PerformClick()

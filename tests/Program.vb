@@ -23,6 +23,11 @@ Public Module Program
         Ui.Run(Sub() Main.Close())
     End Sub
 
+    ''' <summary>Starts the program unless it runs.</summary>
+    Public Sub Running()
+        If Not IsRunning() Then Start()
+    End Sub
+
     Public Function IsRunning() As Boolean
         Return Ui.Run(Function() My.MyProject.Forms.m_FormMain IsNot Nothing AndAlso Not My.MyProject.Forms.m_FormMain.IsDisposed)
     End Function

@@ -135,18 +135,4 @@ Public Class StartupTests
         Ui.Run(Sub() Main.TimerBatMeterSplash.Stop())
     End Sub
 
-    ''' <summary>
-    ''' Starts the program unless it runs, after ending the thread of its last run: under Mono the
-    ''' thread that Ui.Restart leaves keeps running, its dialog answerer then answers the new run's
-    ''' dialogs over there, where FormMain is closed, and a FormMain value set by the answer makes a
-    ''' FormMain on that thread that never loads and whose clock fails.
-    ''' </summary>
-    Friend Shared Sub Running()
-        If Program.IsRunning() Then Return
-        Dim last As Thread = DirectCast(GetType(Ui).GetField("uiThread", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), Thread)
-        last.Abort()
-        last.Join(5000)
-        Program.Start()
-    End Sub
-
 End Class
