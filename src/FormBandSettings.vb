@@ -87,7 +87,7 @@ Public Class FormBandSettings
         Next
 
         ' Two passes, modulation first and then step. Each pass advances the progress bar
-        ' band_number - 1 times.
+        ' band_number times.
         Read_Band_Plan_Settings(band_plan, "MOD")
         Read_Band_Plan_Settings(band_plan, "STEP")
 
@@ -121,7 +121,7 @@ Public Class FormBandSettings
     ''' <summary>
     ''' Steps through the scanner's band menu and copies each displayed value into band_step or
     ''' band_mod for this band plan. It takes one reading per "&gt;" press, for bands 1 to
-    ''' band_number - 1, and advances the wait form's progress bar once per band.
+    ''' band_number, and advances the wait form's progress bar once per band.
     ''' </summary>
     Public Sub Read_Band_Plan_Settings(band_plan As Integer, parameter As String)
         If Not FormMain.port_enabled Then Exit Sub
@@ -158,7 +158,7 @@ Public Class FormBandSettings
             FormMain.Key_Press(">")
         Next
         FormMain.Key_Press("E")
-        For band_loop = 1 To FormMain.band_number - 1
+        For band_loop = 1 To FormMain.band_number
             Dim menu_text As String = ""
             FormMain.Get_Status()
             FormMain.Display()

@@ -23,7 +23,7 @@ Public Class FormCloseCallBank
             DataGridViewCCBank.Item(0, row - 1).Value = row
             DataGridViewCCBank.Item(1, row - 1).Value = (FormMain.FreqMHz(FormMain.cc_banks_freq(row)))
             DataGridViewCCBank.Item(2, row - 1).Value = (FormMain.cc_banks_mod(row))
-            DataGridViewCCBank.Item(3, row - 1).Value = (FormMain.CTCSS_DCS_Decode_Value(FormMain.current_tone).PadLeft(5, FormMain.pad_zero))
+            DataGridViewCCBank.Item(3, row - 1).Value = (FormMain.CTCSS_DCS_Decode_Value(FormMain.cc_banks_tone(row)).PadLeft(5, FormMain.pad_zero))
 
             ' A register reading "00000000" counts as empty; Clear and Store are enabled only if
             ' at least one register holds a frequency, since Load disables both first.
@@ -63,6 +63,7 @@ Public Class FormCloseCallBank
             Dim loaded_mod As String = FormMain.current_modulation
             FormMain.cc_banks_freq(close_call_bank_chan_loaded) = FormMain.current_frequency
             FormMain.cc_banks_mod(close_call_bank_chan_loaded) = FormMain.current_modulation
+            FormMain.cc_banks_tone(close_call_bank_chan_loaded) = FormMain.current_tone
         Next
         Me.Enabled = True
         FormMain.TimerStatus.Enabled = True

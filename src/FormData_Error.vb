@@ -58,7 +58,7 @@ Public Class FormData_Error
             Message = Message & " 225 MHz to 520 MHz" & ControlChars.NewLine
             Message = Message & " 806 MHz to 960 MHz" & ControlChars.NewLine & ControlChars.NewLine
         End If
-        If FormMain.ubc126at = True Then
+        If FormMain.bc125at = True Then
             Message = Message & "  25 MHz to  54 MHz" & ControlChars.NewLine
             Message = Message & " 108 MHz to 174 MHz" & ControlChars.NewLine
             Message = Message & " 225 MHz to 380 MHz" & ControlChars.NewLine

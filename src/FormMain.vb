@@ -339,7 +339,7 @@ Partial Public Class FormMain
     Public current_frequency As String
     Public current_modulation As String
     Public current_tone As String
-    Public current_rssi As String
+    Public current_rssi As String = "00"
 
     'HTML TO FTP SITE
     '// What to include in FTP html file

@@ -44,6 +44,9 @@ Partial Public Class Scanner
     Private tempChannels As HashSet(Of Integer)
     Private tempFreqs As HashSet(Of String)
 
+    ' Transmitters on the air around the scanner: the frequencies its close call hits hold at
+    ' power-on.
+    Private Shared ReadOnly OnAir As String() = {"01465200", "01215000", "04625625"}
     Private Shared ReadOnly TopMenu As String() = {"(unused 1)", "Close Call Hits", "(unused 3)", "Modulation", "Step Size"}
     Private Shared ReadOnly StepCodes As String() = {"05.00", "06.25", "08.33", "10.00", "12.50", "20.00"}
     Private Shared ReadOnly StepTexts As String() = {" 5.0 kHz", " 6.25kHz", " 8.33kHz", "10.0 kHz", "12.5 kHz", "20.0 kHz"}
@@ -283,6 +286,7 @@ Partial Public Class Scanner
                     For r As Integer = 1 To 10
                         ccFreq(r) = ""
                         ccMod(r) = ""
+                        ccTone(r) = ""
                     Next
                 End If
                 menu = ""
@@ -382,19 +386,22 @@ Partial Public Class Scanner
         Return reply.ToString()
     End Function
 
-    ''' <summary>GLG,freq,mod,att,tone,name1,name2,name3,squelch,mute,-,channel. Nothing is ever
-    ''' received, so squelch is 0 and mute 1; while scanning the tuning fields are empty.</summary>
+    ''' <summary>GLG,freq,mod,att,tone,name1,name2,name3,squelch,mute,-,channel. Held on a
+    ''' frequency that is on the air, squelch is 1 and mute 0; otherwise squelch is 0 and mute 1.
+    ''' While scanning the tuning fields are empty.</summary>
     Private Function Reception() As String
         Dim g As String() = {"GLG", "", "", "", "", "", "", "", "0", "1", "", ""}
         If ccRegister > 0 Then
             g(1) = ccFreq(ccRegister)
             g(2) = ccMod(ccRegister)
+            g(4) = ccTone(ccRegister)
         ElseIf held AndAlso holdChannel > 0 Then
             Dim c As String() = channels(holdChannel)
             g(1) = c(1) : g(2) = Modulation(c(1), c(2)) : g(3) = "0" : g(4) = c(3) : g(11) = CStr(holdChannel)
         ElseIf held Then
             g(1) = holdFreq : g(2) = Modulation(holdFreq, holdMod) : g(3) = "0" : g(4) = "0"
         End If
+        If held AndAlso ccRegister = 0 AndAlso Array.IndexOf(OnAir, g(1)) >= 0 Then g(8) = "1" : g(9) = "0"
         Return String.Join(",", g)
     End Function
 

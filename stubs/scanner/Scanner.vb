@@ -26,8 +26,8 @@ Partial Public Class Scanner
     Private lockoutNext As Integer
     ' Per band plan (1, 2) and band (1 to 25): step code ("05.00") and modulation ("AM", "FM").
     Private bandStep(2, 25), bandMod(2, 25) As String
-    ' Close call hits registers 1 to 10: frequency ("" when empty) and modulation.
-    Private ccFreq(10), ccMod(10) As String
+    ' Close call hits registers 1 to 10: frequency ("" when empty), modulation and tone code.
+    Private ccFreq(10), ccMod(10), ccTone(10) As String
 
     Public Sub New(model As String, firmware As String)
         Me.Model = model
@@ -89,8 +89,9 @@ Partial Public Class Scanner
         For r As Integer = 1 To 10
             ccFreq(r) = ""
             ccMod(r) = ""
+            ccTone(r) = ""
         Next
-        ccFreq(1) = "01465200" : ccMod(1) = "FM"
+        ccFreq(1) = "01465200" : ccMod(1) = "FM" : ccTone(1) = "76"
         ccFreq(2) = "01215000" : ccMod(2) = "AM"
         ccFreq(3) = "04625625" : ccMod(3) = "FM"
         ResetDisplay()
