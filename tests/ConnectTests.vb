@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>The scanner on COM1: connect and read, the port list, the status poll and display.</summary>
 Public Class ConnectTests
 

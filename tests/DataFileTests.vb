@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Scanner data files: Save/Load Scanner Settings (.txt) with the PREV backup, Butel .RSF Save As
 ''' and Load, and the header check. Each round trip sets a state through the program, saves it,

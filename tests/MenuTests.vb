@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>Menus and dialogs: the colour scheme.</summary>
 Public Class MenuTests
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Test helper: starts and closes the program as its start does, and reaches FormMain's own
 ''' members. Call these only inside Ui.Run.

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The screens the main window opens: scan channels, custom search, global lockouts, close call
 ''' bank, band settings, notepad and frequency log, each run against the scanner's stand-in.

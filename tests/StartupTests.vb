@@ -1,7 +1,3 @@
-Imports System.Drawing
-Imports System.Reflection
-Imports System.Threading
-
 ''' <summary>Start-up and shut-down: settings file, run log, notepad file, status page.</summary>
 Public Class StartupTests
 
