@@ -34,6 +34,13 @@ Public Class AudioTests
         Program.Running()
         Dim first As String = Nothing, second As String = Nothing, rate As Integer
         Ui.Run(Sub()
+                   ' The status poll stays off, so only these receptions reach the recorder.
+                   Main.TimerStatus.Stop()
+                   Main.scanner_status_allowed = False
+                   If Main.recording_flag Then Main.ButtonStop.PerformClick()
+                   ' Nor does the notepad, whose logging on reception reads the scanner again.
+                   Main.notepad_auto_log = False
+                   Main.notepad_auto_save = False
                    Main.CheckBoxAutoSplit.Checked = True
                    Main.CheckBoxAutoPause.Checked = False
                    Main.CheckBoxAutoRecord.Checked = False
@@ -50,6 +57,8 @@ Public Class AudioTests
                    Main.ButtonStop.PerformClick()
                    Main.CheckBoxAutoSplit.Checked = False
                    rate = Main.sample_frequency
+                   Main.scanner_status_allowed = True
+                   Main.TimerStatus.Start()
                End Sub)
         Assert.NotEqual(first, second)
         Assert.Contains("01460050", second)

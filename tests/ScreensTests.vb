@@ -253,6 +253,7 @@ Public Class ScreensTests
         Ui.Run(Sub()
                    Dim f As FormCustomSearch = My.MyProject.Forms.FormCustomSearch
                    f.Show()
+                   f.ButtonResetDefaults.PerformClick()
                    Edit(f, f.DataGridViewCustomSearch, "DataGridViewCustomSearch_CellEndEdit", 1, 2, "Low band")
                    Edit(f, f.DataGridViewCustomSearch, "DataGridViewCustomSearch_CellEndEdit", 2, 2, "31")
                    Main.custom_scan_banks_start_freq(3) = ""
@@ -275,6 +276,7 @@ Public Class ScreensTests
         Ui.Run(Sub()
                    Dim f As FormCustomSearch = My.MyProject.Forms.FormCustomSearch
                    f.Show()
+                   f.ButtonResetDefaults.PerformClick()
                    Ui.Dialogs.Clear()
                    Edit(f, f.DataGridViewCustomSearch, "DataGridViewCustomSearch_CellEndEdit", 2, 3, "88")
                    Assert.Contains("must be lower the End Frequency", LastDialog())
