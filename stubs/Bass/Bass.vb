@@ -35,9 +35,6 @@ Namespace Un4seen.Bass
                 Return isDefaultDevice
             End Get
         End Property
-        Public Overrides Function ToString() As String
-            Return name
-        End Function
     End Class
 
     Public NotInheritable Class BassNet
