@@ -199,12 +199,12 @@ Partial Public Class FormMain
                 ButtonDropBank10.BackColor = System.Drawing.SystemColors.Control
             End If
 
-            ' This block runs after the bc125at block, so for banks 8 and 9 its outcome is the one
-            ' that stays. Bank 10 is decided only in the block above.
+            ' The ubc126at has banks 8 and 9 too; the bc125at keeps the colours the block above gave.
+            ' Bank 10 is decided only in the block above.
             If ubc126at = True Then
                 If CheckBoxSVC8.Checked = True Then ButtonDropBank8.BackColor = System.Drawing.Color.LightGreen
                 If CheckBoxSVC9.Checked = True Then ButtonDropBank9.BackColor = System.Drawing.Color.LightGreen
-            Else
+            ElseIf bc125at = False Then
                 ButtonDropBank8.BackColor = System.Drawing.SystemColors.Control
                 ButtonDropBank9.BackColor = System.Drawing.SystemColors.Control
             End If

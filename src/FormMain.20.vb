@@ -80,6 +80,16 @@ Partial Public Class FormMain
         If big_display_form_size_y <= 250 Then big_display_form_size_y = 250
         If ribbon_display_form_size_x <= 845 Then ribbon_display_form_size_x = 845
         If ribbon_display_form_size_y <= 62 Then ribbon_display_form_size_y = 62
+        If ftp_html_refresh_period <= 0 Then ftp_html_refresh_period = 10
+        If ftp_html_h1_px = "" Then ftp_html_h1_px = "24"
+        If ftp_html_h2_px = "" Then ftp_html_h2_px = "18"
+        If ftp_html_p1_px = "" Then ftp_html_p1_px = "16"
+        If ftp_html_p2_px = "" Then ftp_html_p2_px = "14"
+        If ftp_html_f1_px = "" Then ftp_html_f1_px = "12"
+        If ftp_html_back_colour.ToArgb = ftp_html_fore_colour.ToArgb Then
+            ftp_html_back_colour = Color.White
+            ftp_html_fore_colour = Color.Black
+        End If
         TimerClock.Interval = timer_clock_tick
         TimerStatus.Interval = If(auto_status_tick, auto_timer_status_tick, timer_status_tick)
         TimerBatMeter.Interval = timer_battery_meter_tick

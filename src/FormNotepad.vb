@@ -115,7 +115,8 @@ Public Class FormNotepad
     End Sub
 
     Private Sub txtNotepad_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNotepad.TextChanged
-        ' Measures FormMain.notepad_text, not the text box contents.
+        ' Keeps FormMain.notepad_text in step with what is typed, then measures it.
+        FormMain.notepad_text = txtNotepad.Text
         Display_Notepad_Size(FormMain.notepad_text)
     End Sub
     Private Sub Display_Notepad_Size(ByVal preview_data As String)
@@ -150,7 +151,9 @@ Public Class FormNotepad
     End Sub
     Private Sub txtNotepad_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtNotepad.MouseDoubleClick
         'Log and Record Autosaved when in Scan125
+        FormMain.notepad_log_current = True
         notepad_add("")
+        FormMain.notepad_log_current = False
     End Sub
     Public Sub notepad_add(ByVal info_to_log As String)
         Dim location_found As Boolean = False

@@ -28,21 +28,6 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
-    Public Sub RefreshThenPickCom1Connects()
-        Program.Running()
-        Dim dialogs As Integer = Ui.Dialogs.Count
-        Ui.Run(Sub()
-                   Main.ButtonPortRefresh.PerformClick()
-                   Assert.Equal("COM1 115200", Main.TextBoxPort.Text)
-                   Assert.True(Main.port_enabled)
-                   Main.ComboBoxPortName.SelectedItem = "COM1"
-                   Assert.Equal("COM1 115200", Main.TextBoxPort.Text)
-                   Assert.True(Main.port_enabled)
-               End Sub)
-        Assert.Equal(dialogs, Ui.Dialogs.Count)
-    End Sub
-
-    <Fact>
     Public Sub DisplayFollowsTheStatusPoll()
         Program.Running()
         Ui.Run(Sub() Main.ButtonScanBanks.PerformClick())

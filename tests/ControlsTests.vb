@@ -279,6 +279,32 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub Bc125atServiceScanShowsItsBanks8And9On()
+        Running()
+        Ui.Run(Sub()
+                   Main.ubc125xlt = False
+                   Main.bc125at = True
+                   Try
+                       Quietly(Sub()
+                                   Main.CheckBoxSVC8.Checked = True
+                                   Main.CheckBoxSVC9.Checked = True
+                               End Sub)
+                       Main.ButtonScanServices.PerformClick()
+                       Assert.Equal(Color.LightGreen, Main.ButtonDropBank8.BackColor)
+                       Assert.Equal(Color.LightGreen, Main.ButtonDropBank9.BackColor)
+                   Finally
+                       Main.bc125at = False
+                       Main.ubc125xlt = True
+                       Quietly(Sub()
+                                   Main.CheckBoxSVC8.Checked = False
+                                   Main.CheckBoxSVC9.Checked = False
+                               End Sub)
+                       Main.ButtonScanBanks.PerformClick()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LockoutKeysPressLOnceForTemporaryAndFollowTheHeldChannel()
         Running()
         Ui.Run(Sub()

@@ -89,6 +89,20 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
+    Public Sub FirstModulationPickInANewWindowIsSent()
+        Ui.Run(Sub()
+                   SetChannel(302, "Pick", "01465200", "AUTO")
+                   My.MyProject.Forms.FormScanChannels.Close()
+                   Dim grid As DataGridView = ScanChannels().DataGridViewBank1
+                   grid.CurrentCell = grid.Item(5, 301)
+                   grid.BeginEdit(True)
+                   DirectCast(grid.EditingControl, ComboBox).SelectedItem = "FM"
+                   grid.EndEdit()
+                   Assert.Equal("FM", Split(OnScanner(302), ",")(2))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ScanChannelFrequencyMustBeDigitsAndInBand()
         Ui.Run(Sub()
                    SetChannel(305, "Keep", "01460000", "FM")
@@ -317,8 +331,8 @@ Public Class ScreensTests
     Public Sub CloseCallBankReadsStoresAndClears()
         Ui.Run(Sub()
                    SetChannel(490, "", "00000000", "AUTO")
+                   Main.ButtonCCBank.PerformClick()
                    Dim f As FormCloseCallBank = My.MyProject.Forms.FormCloseCallBank
-                   f.Show()
                    Dim grid As DataGridView = f.DataGridViewCCBank
                    Assert.Equal("0146.5200", grid.Item(1, 0).Value)
                    Assert.Equal("100.0", grid.Item(3, 0).Value)
@@ -378,8 +392,9 @@ Public Class ScreensTests
     Public Sub NotepadLogsCurrentAndClears()
         Ui.Run(Sub()
                    HoldOn("01568000", "FM")
+                   Main.ButtonNotepadViewEdit.PerformClick()
                    Dim f As FormNotepad = My.MyProject.Forms.FormNotepad
-                   f.Show()
+                   Assert.True(f.Visible)
                    Dim logged As Integer = If(File.Exists("scan125-frequency.log"), File.ReadAllLines("scan125-frequency.log").Length, 0)
                    Main.ButtonLogCurrent.PerformClick()
                    Assert.Contains(",0156.8000, FM,", f.txtNotepad.Text)
@@ -393,6 +408,27 @@ Public Class ScreensTests
                    Assert.Equal("", Main.notepad_text)
                    Assert.Equal("", f.txtNotepad.Text)
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NotepadKeepsTypedTextAndADoubleClickStampsALine()
+        ' As a user sees it: after the first status poll has filled the display.
+        Assert.True(Ui.WaitFor(Function() Main.screen_tag_name IsNot Nothing))
+        Ui.Run(Sub()
+                   Main.ButtonNotepadViewEdit.PerformClick()
+                   Dim f As FormNotepad = My.MyProject.Forms.FormNotepad
+                   f.CheckBoxAutoLog.Checked = False
+                   f.txtNotepad.AppendText("my own note" & vbCrLf)
+                   HoldOn("01571000", "FM")
+                   Main.ButtonLogCurrent.PerformClick()
+                   Assert.Contains("my own note", f.txtNotepad.Text)
+                   HoldOn("01572000", "FM")
+                   Handler(f, "txtNotepad_MouseDoubleClick", f.txtNotepad, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                   Assert.Contains(",0157.2000, FM,", f.txtNotepad.Text)
+               End Sub)
+        Program.Close()
+        Assert.Contains("my own note", File.ReadAllText(FormMain.note_file))
+        Program.Start()
     End Sub
 
     <Fact>
@@ -438,8 +474,11 @@ Public Class ScreensTests
     <Fact>
     Public Sub FrequencyLogRefreshesByHandAndByTimer()
         Ui.Run(Sub()
+                   Ui.HoldCtrl(True)
+                   Main.ButtonNotepadViewEdit.PerformClick()
+                   Ui.HoldCtrl(False)
                    Dim f As FormFreqLog = My.MyProject.Forms.FormFreqLog
-                   f.Show()
+                   Assert.True(f.Visible)
                    HoldOn("01569000", "FM")
                    Main.ButtonLogCurrent.PerformClick()
                    f.ButtonRefresh.PerformClick()

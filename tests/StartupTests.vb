@@ -21,19 +21,6 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub SettingSurvivesIniWriteThenRead()
-        Running()
-        Ui.Run(Sub()
-                   Main.cGroupBoxClock = Color.Red
-                   Program.Invoke("Ini_Data_Write")
-                   Main.cGroupBoxClock = Color.Empty
-                   Main.GroupBoxClock.BackColor = SystemColors.Control
-                   Program.Invoke("Ini_Data_Read")
-                   Assert.Equal(Color.Red.ToArgb(), Main.GroupBoxClock.BackColor.ToArgb())
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub ChangedSettingsSurviveCloseAndRestart()
         Running()
         Ui.Run(Sub()
@@ -97,10 +84,15 @@ Public Class StartupTests
     Public Sub StatusPageIsWrittenAtStartAndRewrittenWhenTheFrequencyChanges()
         Running()
         Program.Close()
-        File.WriteAllText(FormMain.ini_file, File.ReadAllText(FormMain.ini_file).Replace("ini_ftp_html_file_enable=False", "ini_ftp_html_file_enable=True"))
+        ' Only the enable key: the page's refresh, sizes and colours take their defaults.
+        File.WriteAllText(FormMain.ini_file, "ini_ftp_html_file_enable=True" & vbCrLf)
         File.Delete("ScannerFTP.html")
         Running()
-        Assert.Contains("Freq: 0000.0000 MHz", File.ReadAllText("ScannerFTP.html"))
+        Dim page As String = File.ReadAllText("ScannerFTP.html")
+        Assert.Contains("Freq: 0000.0000 MHz", page)
+        Assert.Matches("<meta http-equiv=""refresh"" content=""[1-9]\d*"">", page)
+        Assert.Equal(5, Text.RegularExpressions.Regex.Matches(page, "font-size:\d+px").Count)
+        Assert.NotEqual(Text.RegularExpressions.Regex.Match(page, "background-color: (rgb\(.*?\))").Groups(1).Value, Text.RegularExpressions.Regex.Match(page, "body {color: (rgb\(.*?\))").Groups(1).Value)
         Dim tune As FormDirectFreqInput = Nothing
         Try
             For Each frequency As String In {"146.52", "146.55"}

@@ -86,6 +86,14 @@ Public Module Ui
         Return False
     End Function
 
+    ''' <summary>Holds Ctrl down or lets it go, as Mono's X11 keyboard state that Control.ModifierKeys reads.</summary>
+    Public Sub HoldCtrl(ByVal down As Boolean)
+        Dim x11 As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim keyboard As Object = x11.GetField("Keyboard", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim state As Byte() = DirectCast(keyboard.GetType().GetField("key_state_table", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(keyboard), Byte())
+        state(Keys.ControlKey) = If(down, CByte(&H80), CByte(0))
+    End Sub
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Then Continue For

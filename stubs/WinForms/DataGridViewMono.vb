@@ -4,13 +4,16 @@
 '   that pick a row by its header hand such a click on to their RowHeaderMouseClick handler.
 ' - Mono creates a form's BindingContext on its first use. When that first use is a combo box cell
 '   starting its edit, the new context ends the edit at once and the cell takes an empty value. The
-'   band settings grid, whose combo box cells carry their own items, makes the context when the
-'   form loads.
+'   scan channels and band settings grids make the context when their form loads.
 Partial Public Class FormScanChannels
 
     Private Sub DataGridViewBank1_MouseClick(sender As Object, e As MouseEventArgs) Handles DataGridViewBank1.MouseClick
         Dim hit As DataGridView.HitTestInfo = DataGridViewBank1.HitTest(e.X, e.Y)
         If hit.Type = DataGridViewHitTestType.RowHeader Then DataGridViewBank1_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+    End Sub
+
+    Private Sub FormScanChannels_BindingContext(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim context As BindingContext = DataGridViewBank1.BindingContext
     End Sub
 
 End Class
