@@ -91,7 +91,7 @@ Public Class ConnectTests
     ''' <summary>Starts socat with a pty linked as the given COM name in the working folder.</summary>
     Private Function Line(ByVal port As String, ByVal other As String) As Process
         Dim socat As Process = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & port & ",raw,echo=0 " & other) With {.UseShellExecute = False})
-        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(port), 10000))
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists(port), 10000))
         Return socat
     End Function
 

@@ -23,7 +23,7 @@ Public Class ControlsTests
 
     ''' <summary>Calls a form's own (private) member, chosen by name and argument count.</summary>
     Private Shared Function Handler(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
-        Return target.GetType().GetMethods(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) _
+        Return target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public) _
             .First(Function(m) m.Name = name AndAlso m.GetParameters().Length = args.Length).Invoke(target, args)
     End Function
 

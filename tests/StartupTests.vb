@@ -91,8 +91,8 @@ Public Class StartupTests
         Dim page As String = File.ReadAllText("ScannerFTP.html")
         Assert.Contains("Freq: 0000.0000 MHz", page)
         Assert.Matches("<meta http-equiv=""refresh"" content=""[1-9]\d*"">", page)
-        Assert.Equal(5, Text.RegularExpressions.Regex.Matches(page, "font-size:\d+px").Count)
-        Assert.NotEqual(Text.RegularExpressions.Regex.Match(page, "background-color: (rgb\(.*?\))").Groups(1).Value, Text.RegularExpressions.Regex.Match(page, "body {color: (rgb\(.*?\))").Groups(1).Value)
+        Assert.Equal(5, Regex.Matches(page, "font-size:\d+px").Count)
+        Assert.NotEqual(Regex.Match(page, "background-color: (rgb\(.*?\))").Groups(1).Value, Regex.Match(page, "body {color: (rgb\(.*?\))").Groups(1).Value)
         Dim tune As FormDirectFreqInput = Nothing
         Try
             For Each frequency As String In {"146.52", "146.55"}

@@ -97,7 +97,7 @@ Public Module Ui
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Then Continue For
-            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim message = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
             Dialogs.Add(f.Text & ": " & If(message IsNot Nothing, CStr(message.GetValue(f)), String.Join(" ", Texts(f))))
             Dim button As Button = Buttons(f).FirstOrDefault(Function(b) b.Text.Replace("&", "").Equals(Answer, StringComparison.OrdinalIgnoreCase))
             If button IsNot Nothing Then button.PerformClick()
