@@ -15,7 +15,8 @@ Public Class DialogResetColours
         FormMain.BackColor = SystemColors.Control
         FormMain.cMe = SystemColors.Control
 
-        ' Of the back colours set here, only the menu strip uses ActiveCaption instead of Control.
+        ' Of the back colours set here, only the menu strip (ActiveCaption) and the display box (orange)
+        ' are not Control.
         FormMain.MenuStripMain.BackColor = SystemColors.ActiveCaption
         FormMain.cMenuStripMain = SystemColors.ActiveCaption
 
@@ -58,8 +59,8 @@ Public Class DialogResetColours
         FormMain.GroupBoxScannerVirtual.BackColor = SystemColors.Control
         FormMain.cGroupBoxScanner = SystemColors.Control
 
-        FormMain.GroupBoxDisplay.BackColor = SystemColors.Control
-        ' Here the stored value is Orange while the back colour set just above is Control.
+        ' The display box goes back to its orange default, as at a first start.
+        FormMain.GroupBoxDisplay.BackColor = Color.Orange
         FormMain.cGroupBoxDisplay = Color.Orange
 
         FormMain.GroupBoxBearcat.BackColor = SystemColors.Control
