@@ -88,6 +88,10 @@ Public Class FormCTCSSTable
 
     Private Sub DataGridCTCSSTable_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridCTCSSTable.CellContentClick
 
+        If e.RowIndex < 0 Then
+            Return
+        End If
+
         FormMain.ctcss_table_value = CType(DataGridCTCSSTable(e.ColumnIndex, e.RowIndex).Value, String)
 
         Me.Close()
