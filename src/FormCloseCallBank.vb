@@ -73,6 +73,7 @@ Public Class FormCloseCallBank
         Dim DataGridViewCCBank_image As New Bitmap(DataGridViewCCBank.Width, DataGridViewCCBank.Height)
         DataGridViewCCBank.DrawToBitmap(DataGridViewCCBank_image, New Rectangle(0, 0, DataGridViewCCBank.Width, DataGridViewCCBank.Height))
         e.Graphics.DrawImage(DataGridViewCCBank_image, 0, 0)
+        DataGridViewCCBank_image.Dispose()
     End Sub
 
     Private Sub ButtonPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrint.Click
