@@ -195,6 +195,7 @@ Partial Public Class FormCustomSearch
             New Rectangle(0, 0, DataGridViewCustomSearch.Width,
                           DataGridViewCustomSearch.Height))
         e.Graphics.DrawImage(bitmap, 0, 0)
+        bitmap.Dispose()
     End Sub
     Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
         CustomSearchPrint()
