@@ -320,6 +320,7 @@ Public Class FormGlobalLockouts
                                 New Rectangle(0, 0, Me.DataGridViewGlobalLockouts.Width, _
                                 Me.DataGridViewGlobalLockouts.Height))
         e.Graphics.DrawImage(formImage, 0, 0)
+        formImage.Dispose()
 
     End Sub
 
@@ -335,11 +336,11 @@ Public Class FormGlobalLockouts
 
         PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
 
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Left = 1
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Right = 1
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Top = 1
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 1
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Landscape = False
+        PrintDocument1.DefaultPageSettings.Margins.Left = 1
+        PrintDocument1.DefaultPageSettings.Margins.Right = 1
+        PrintDocument1.DefaultPageSettings.Margins.Top = 1
+        PrintDocument1.DefaultPageSettings.Margins.Bottom = 1
+        PrintDocument1.DefaultPageSettings.Landscape = False
         PrintDocument1.DocumentName = "GLOBAL LOCKOUTS"
 
         PrintDocument1.Print()
