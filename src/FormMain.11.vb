@@ -97,7 +97,7 @@ Partial Public Class FormMain
         End If
         If lines = 6 Then
             fields_req = 14 'Main is 13 + terminator
-        ElseIf lines = 6 Then
+        ElseIf lines = 4 Then
             fields_req = 10
         Else
             fields_req = 14 'Default 
@@ -441,15 +441,15 @@ Partial Public Class FormMain
             status_char_counter = Len(status_fields(1))
 
             If status_char_counter <= 4 Then
-                TextBoxDispLine1.Font = New System.Drawing.Font(font_name, font_large, FontStyle.Bold)
-                TextBoxDispLine4.Font = New System.Drawing.Font(font_name, font_large, FontStyle.Bold)
-                TextBoxDispLine5.Font = New System.Drawing.Font(font_name, font_large, FontStyle.Bold)
-                TextBoxDispLine6.Font = New System.Drawing.Font(font_name, font_large, FontStyle.Bold)
+                Set_Disp_Font(TextBoxDispLine1, font_large)
+                Set_Disp_Font(TextBoxDispLine4, font_large)
+                Set_Disp_Font(TextBoxDispLine5, font_large)
+                Set_Disp_Font(TextBoxDispLine6, font_large)
             Else
-                TextBoxDispLine1.Font = New System.Drawing.Font(font_name, font_medium, FontStyle.Bold)
-                TextBoxDispLine4.Font = New System.Drawing.Font(font_name, font_small, FontStyle.Bold)
-                TextBoxDispLine5.Font = New System.Drawing.Font(font_name, font_small, FontStyle.Bold)
-                TextBoxDispLine6.Font = New System.Drawing.Font(font_name, font_medium, FontStyle.Bold)
+                Set_Disp_Font(TextBoxDispLine1, font_medium)
+                Set_Disp_Font(TextBoxDispLine4, font_small)
+                Set_Disp_Font(TextBoxDispLine5, font_small)
+                Set_Disp_Font(TextBoxDispLine6, font_medium)
             End If
             'format line 1 from field 2
             disp = status_fields(2)
@@ -643,7 +643,7 @@ Partial Public Class FormMain
                             If CInt(current_channel) >= CInt(last_channel) Then
                                 temp_frequency = "u"
                             Else
-                                If last_channel > last_channel_dash Then
+                                If Val(last_channel) > Val(last_channel_dash) Then
                                     temp_frequency = "u"
                                 Else
                                     temp_frequency = "d"
@@ -835,6 +835,14 @@ Partial Public Class FormMain
         End If
 
         Application.DoEvents()
+    End Sub
+
+    Private Sub Set_Disp_Font(box As TextBox, size As Single)
+        Dim f As System.Drawing.Font = box.Font
+        If f.Style = FontStyle.Bold AndAlso f.Size = size AndAlso (f.Name = font_name OrElse f.OriginalFontName = font_name) Then
+            Exit Sub
+        End If
+        box.Font = New System.Drawing.Font(font_name, size, FontStyle.Bold)
     End Sub
 
     Private Sub TimerStatus_Tick(sender As Object, e As EventArgs) Handles TimerStatus.Tick
