@@ -476,6 +476,7 @@ Partial Public Class FormMain
                 file_contents = My.Computer.FileSystem.ReadAllText(fspec_source)
             Catch ex As Exception
                 MsgBox("File " & fspec_source & " Read Error : " & ex.Message, vbExclamation + vbOKOnly, app_name & " - DATA File Read Error")
+                scanner_sync = False
                 FormWaitWritingScanner.Close()
                 Exit Sub
             End Try
