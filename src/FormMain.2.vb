@@ -381,7 +381,7 @@ Partial Public Class FormMain
                 ' Returns with the wait form open, the status timer stopped and the form disabled;
                 ' FormMain_Load closes the wait form for this case.
                 Exit Sub
-            ElseIf model = "" Then
+            ElseIf model = "" Or model = "Unknown" Then
             Else
                 Program_Mode("LOCK")
                 If port_enabled Then Firmware_Get()
@@ -441,12 +441,13 @@ Partial Public Class FormMain
             If port_enabled Then
                 scanner_status_allowed = True
                 TimerStatus.Start()
-                ' The form is re-enabled only while the port is still enabled; otherwise it stays
-                ' disabled behind the error dialog.
+                ' While the port is still enabled the form is re-enabled here; otherwise it stays
+                ' disabled behind the error dialog until that dialog closes.
                 Me.Enabled = True
             Else
                 DialogCOMErrorMessage.TextBoxErrorMsg.Text = ("Communication with Scanner Lost - Please Refresh/Select COM Port Again")
                 DialogCOMErrorMessage.ShowDialog()
+                Me.Enabled = True
             End If
         Else
         End If
