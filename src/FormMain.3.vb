@@ -472,10 +472,10 @@ Partial Public Class FormMain
                         ' this bar and the display bars below must accept 0 to 10.
                         ProgressBarRSSI.Value = 10
 
-                    Case Is > 400
+                    Case Is > (rssi_base + 200)
                         ProgressBarRSSI.Value = 9
 
-                    Case Is > (rssi_base + 200)
+                    Case Is > (rssi_base + 175)
                         ProgressBarRSSI.Value = 8
 
                     Case Is > (rssi_base + 150)
