@@ -305,15 +305,20 @@ ExitRead:
             line_index = InStr(com_read_buffer, vbCr)
         End If
 
-        If line_index <> 0 Then
+        Do While line_index <> 0
             ' ...strip terminator CR from line
             receivedata = Mid(com_read_buffer, 1, line_index - 1)
-            ' Clearing the whole buffer also drops any text that came after the first CR in the
-            ' same chunk.
-            com_read_buffer = ""
-            com_command_reply = receivedata
-            com_read_done = True
-        End If
+            ' Text after the first CR stays in the buffer, so a line that arrived in the same
+            ' chunk is kept.
+            com_read_buffer = Mid(com_read_buffer, line_index + 1)
+            ' A line equal to the command sent is taken as an echo, and the reply is the next line.
+            If receivedata <> com_command_sent Then
+                com_command_reply = receivedata
+                com_read_done = True
+                Exit Do
+            End If
+            line_index = InStr(com_read_buffer, vbCr)
+        Loop
 
         Return
 
