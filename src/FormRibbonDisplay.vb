@@ -76,18 +76,27 @@ Public Class FormRibbonDisplay
             Call set_font_size(2)
         ElseIf form_width >= 900 Then
             Call set_font_size(1)
+        Else
+            Call set_font_size(0)
         End If
     End Sub
 
     Private Sub set_font_size(font_increase As Integer)
         ' Sizes start from the def_line fields, not the current font, so repeated calls never add
         ' up. Every line is made bold.
-        Me.RichTextBox1.Font = New Font(Me.RichTextBox1.Font.Name, def_line1_font_size + font_increase, FontStyle.Bold)
-        Me.RichTextBox2.Font = New Font(Me.RichTextBox2.Font.Name, def_line2_font_size + font_increase, FontStyle.Bold)
-        Me.RichTextBox3.Font = New Font(Me.RichTextBox3.Font.Name, def_line3_font_size + font_increase, FontStyle.Bold)
-        Me.RichTextBox4.Font = New Font(Me.RichTextBox4.Font.Name, def_line4_font_size + font_increase, FontStyle.Bold)
-        Me.RichTextBox5.Font = New Font(Me.RichTextBox5.Font.Name, def_line5_font_size + font_increase, FontStyle.Bold)
-        Me.RichTextBox6.Font = New Font(Me.RichTextBox6.Font.Name, def_line6_font_size + font_increase, FontStyle.Bold)
+        Call replace_font(Me.RichTextBox1, def_line1_font_size + font_increase)
+        Call replace_font(Me.RichTextBox2, def_line2_font_size + font_increase)
+        Call replace_font(Me.RichTextBox3, def_line3_font_size + font_increase)
+        Call replace_font(Me.RichTextBox4, def_line4_font_size + font_increase)
+        Call replace_font(Me.RichTextBox5, def_line5_font_size + font_increase)
+        Call replace_font(Me.RichTextBox6, def_line6_font_size + font_increase)
+    End Sub
+
+    Private Sub replace_font(box As RichTextBox, size As Integer)
+        Dim old_font As Font = box.Font
+        box.Font = New Font(old_font.Name, size, FontStyle.Bold)
+        ' Keep an inherited parent font alive; only the box's own font is released.
+        If box.Parent IsNot Nothing AndAlso old_font IsNot box.Parent.Font Then old_font.Dispose()
     End Sub
 
     '## snap the from to the edge of the screen if it moves close to an edge ##
