@@ -123,8 +123,7 @@ Partial Public Class FormScanChannels
         tempz = DataGridViewBank1.Item(2, e.RowIndex).Value
 
         If e.ColumnIndex < 5 Then
-            Scan_Channel_Tune(tempz)         ' Bank, Channel, Chan Name, Frequency
-            Exit Sub
+            Exit Sub                         ' Tuning for these columns is done by the CellDoubleClick handler
         End If
         temps = DataGridViewBank1.Item(e.ColumnIndex, e.RowIndex).Value
         If e.ColumnIndex = 9 Then
@@ -469,7 +468,7 @@ Partial Public Class FormScanChannels
             End If
             If temps = "CTCSS" Then
                 Call FormCTCSSTable.ShowDialog()
-                If FormMain.ctcss_table_value <> FormMain.scan_banks_tone(e.RowIndex + 1) Then
+                If FormMain.ctcss_table_value <> FormMain.scan_banks_tone(tempz) Then
                     FormMain.scan_banks_tone(tempz) = FormMain.CTCSS_DCS_Code_Value(FormMain.ctcss_table_value)
                     DataGridViewBank1.Item(e.ColumnIndex + 1, e.RowIndex).Value = FormMain.ctcss_table_value
                 End If
@@ -1400,15 +1399,17 @@ Partial Public Class FormScanChannels
             Enter_chan_to_Grid(tempz)
             Process_Data(tempz)
 
-            FormMain.scan_banks_chan_name(tempq) = ""           ' Clear DATA
-            FormMain.scan_banks_freq(tempq) = "00000000"
-            FormMain.scan_banks_mod(tempq) = "AUTO"
-            FormMain.scan_banks_tone(tempq) = "0"
-            FormMain.scan_banks_delay(tempq) = "2"
-            FormMain.scan_banks_lout(tempq) = "1"
-            FormMain.scan_banks_pri(tempq) = "0"
-            Enter_chan_to_Grid(tempq)
-            FormMain.Delete_Channel(tempq)
+            If tempq < copy_location Or tempq > copy_location + copy_counter - 1 Then
+                FormMain.scan_banks_chan_name(tempq) = ""           ' Clear DATA
+                FormMain.scan_banks_freq(tempq) = "00000000"
+                FormMain.scan_banks_mod(tempq) = "AUTO"
+                FormMain.scan_banks_tone(tempq) = "0"
+                FormMain.scan_banks_delay(tempq) = "2"
+                FormMain.scan_banks_lout(tempq) = "1"
+                FormMain.scan_banks_pri(tempq) = "0"
+                Enter_chan_to_Grid(tempq)
+                FormMain.Delete_Channel(tempq)
+            End If
         Next
         Select_Button_Control("RESET")
 
@@ -1541,7 +1542,7 @@ Partial Public Class FormScanChannels
     Private Sub ButtonTune_Click(sender As Object, e As EventArgs) Handles ButtonTune.Click
         Dim tempint As Integer = 0
         Dim tempz As Integer = DataGridViewBank1.CurrentRow.Index
-        tempint = tempz + 1
+        tempint = DataGridViewBank1.Item(2, tempz).Value
 
         Scan_Channel_Tune(tempint)
     End Sub
@@ -1634,6 +1635,7 @@ Partial Public Class FormScanChannels
         Dim bm As New Bitmap(DataGridViewBank1.Width, DataGridViewBank1.Height)       '# Size of the printing area
         DataGridViewBank1.DrawToBitmap(bm, New Rectangle(0, 0, DataGridViewBank1.Width, DataGridViewBank1.Height))
         e.Graphics.DrawImage(bm, 0, 0)
+        bm.Dispose()
     End Sub
 
     Private Sub ButtomPBank1_Click(sender As Object, e As EventArgs) Handles ButtomPBank1.Click
@@ -1728,6 +1730,7 @@ Partial Public Class FormScanChannels
                 Control_CopyCtrlV()
             End If
         Catch ex As Exception
+            MsgBox("Copy/Paste Error : " & ex.Message, MsgBoxStyle.Exclamation, FormMain.app_name & " - Copy/Paste Error")
         End Try
     End Sub
 
@@ -1794,6 +1797,7 @@ Partial Public Class FormScanChannels
             MsgBox("The data value " & tempt & " is not valid for this cell!")
             Exit Sub
         End If
+        If tempc >= 5 Then tempo = tempt
 
         If (DataGridViewBank1.GetCellCount(System.Windows.Forms.DataGridViewElementStates.Selected) = 1) Then
             Try
