@@ -48,10 +48,10 @@ Public Class FormUpdateCheck
             TextBoxCurrentVersion.Text = "Unknown"
             TextBoxInfo.Text = "Sorry - Current Version Information not Available.  Please try again later!"
         Else
-            RemotePV = Mid(html, position + Len(findversion), 7)
+            RemotePV = System.Text.RegularExpressions.Regex.Match(Mid(html, position + Len(findversion)), "^[0-9]+(\.[0-9]+)*").Value
             TextBoxCurrentVersion.Text = RemotePV
 
-            Select Case StrComp(LocalPV, RemotePV)
+            Select Case CompareVersions(LocalPV, RemotePV)
                 Case 1
                     TextBoxInfo.Text = "Your version is later than the official version.  No update available."
                     ' An automatic check closes the form quietly when no update is needed.
@@ -71,6 +71,14 @@ Public Class FormUpdateCheck
         End If
 
     End Sub
+
+    'Compare two version strings numerically, falling back to a text comparison
+    Private Function CompareVersions(ByVal a As String, ByVal b As String) As Integer
+        Dim va As Version = Nothing
+        Dim vb As Version = Nothing
+        If Version.TryParse(a, va) AndAlso Version.TryParse(b, vb) Then Return Math.Sign(va.CompareTo(vb))
+        Return StrComp(a, b)
+    End Function
 #End Region
 
 #Region "Buttons"
