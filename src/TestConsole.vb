@@ -16,6 +16,7 @@ Public Class TestConsole
     End Sub
 
     Private Sub TestConsole_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        test_stop_commands = True
         FormMain.com_do_not_error = False
         FormMain.TimerBatMeter.Start()
         FormMain.TimerStatus.Start()
@@ -93,11 +94,11 @@ Public Class TestConsole
         test_stop_commands = False
 
         ''bring in any characters to start with
-        If TextBoxTest.Text <> "" Then
+        If Len(TextBoxTest.Text) >= 3 Then
             ' A typed start needs at least three characters, for example BQX.
-            i1 = Asc(Mid(TextBoxTest.Text, 1, 1))
-            i2 = Asc(Mid(TextBoxTest.Text, 2, 1))
-            i3 = Asc(Mid(TextBoxTest.Text, 3, 1))
+            i1 = Asc(UCase(Mid(TextBoxTest.Text, 1, 1)))
+            i2 = Asc(UCase(Mid(TextBoxTest.Text, 2, 1)))
+            i3 = Asc(UCase(Mid(TextBoxTest.Text, 3, 1)))
         End If
 
         ''FIRST LINE GET
