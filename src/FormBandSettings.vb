@@ -337,6 +337,7 @@ Public Class FormBandSettings
         Dim memoryBIT As New Bitmap(DataGridViewBands.Width, DataGridViewBands.Height)
         DataGridViewBands.DrawToBitmap(memoryBIT, New Rectangle(0, 0, DataGridViewBands.Width, DataGridViewBands.Height))
         e.Graphics.DrawImage(memoryBIT, 0, 0)
+        memoryBIT.Dispose()
     End Sub
 
     Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
