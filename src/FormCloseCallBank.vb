@@ -84,11 +84,11 @@ Public Class FormCloseCallBank
         If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             ' Margins are in hundredths of an inch.
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Left = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Right = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Top = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Landscape = False
+            PrintDocument1.DefaultPageSettings.Margins.Left = 1
+            PrintDocument1.DefaultPageSettings.Margins.Right = 1
+            PrintDocument1.DefaultPageSettings.Margins.Top = 1
+            PrintDocument1.DefaultPageSettings.Margins.Bottom = 1
+            PrintDocument1.DefaultPageSettings.Landscape = False
             PrintDocument1.DocumentName = "CLOSE CALL BANK"
         Else
             Exit Sub

@@ -204,11 +204,11 @@ Partial Public Class FormCustomSearch
         If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK _
              Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Left = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Right = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Top = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Landscape = False
+            PrintDocument1.DefaultPageSettings.Margins.Left = 1
+            PrintDocument1.DefaultPageSettings.Margins.Right = 1
+            PrintDocument1.DefaultPageSettings.Margins.Top = 1
+            PrintDocument1.DefaultPageSettings.Margins.Bottom = 1
+            PrintDocument1.DefaultPageSettings.Landscape = False
             PrintDocument1.DocumentName = "CUSTOM SEARCH BANKS"
         Else
             Exit Sub

@@ -1685,11 +1685,11 @@ Partial Public Class FormScanChannels
 
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Left = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Right = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Top = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 1
-            PrintDocument1.PrinterSettings.DefaultPageSettings.Landscape = True
+            PrintDocument1.DefaultPageSettings.Margins.Left = 1
+            PrintDocument1.DefaultPageSettings.Margins.Right = 1
+            PrintDocument1.DefaultPageSettings.Margins.Top = 1
+            PrintDocument1.DefaultPageSettings.Margins.Bottom = 1
+            PrintDocument1.DefaultPageSettings.Landscape = True
             PrintDocument1.DocumentName = "SCAN CHANNEL BANKS"
         Else
             Exit Sub
