@@ -214,8 +214,8 @@ Partial Public Class FormMain
         'Valid Characters
         valid_chars_eol = valid_chars & vbCrLf
 
-        ' scanner_sync stays True while parsing; it is set back to False on the header error and
-        ' at the end.
+        ' scanner_sync stays True while parsing; it is set back to False on a read or header error
+        ' and at the end.
         scanner_sync = True
 
         FormWaitWritingScanner.Show()
@@ -225,6 +225,7 @@ Partial Public Class FormMain
                 e = My.Computer.FileSystem.ReadAllText(rsf_file)
             Catch ex As Exception
                 MsgBox("File " & rsf_file & " Read Error : " & ex.Message, MsgBoxStyle.Exclamation, app_name & " - RSF File Read Error")
+                scanner_sync = False
                 FormWaitWritingScanner.Close()
                 Return
             End Try
