@@ -399,9 +399,7 @@ skip_all_checks:
 
         ' Only the Location, Date & Time, Frequency and Mod columns tune the scanner.
         If e.ColumnIndex < 4 Then
-            'fast tune to frequency and modulation mode
-            FormMain.QuickSearchHold(FormMain.autosaved_frequency(data_line_number), "", FormMain.autosaved_modulation(data_line_number), "", "", "", "", "", "", "", "", "", "")
-            Exit Sub
+            Exit Sub                         ' Tuning for these columns is done by the CellDoubleClick handler
         End If
     End Sub
 
