@@ -404,6 +404,12 @@ Public Class ControlsTests
                                    My.MyProject.Forms.FormRibbonDisplay.RichTextBox3.Text = Main.TextBoxDispLine3.Text))
         Ui.Run(Sub()
                    Assert.Equal("5", Main.TextBoxVolume.Text)
+                   ' Widened past 900 pixels and back, the ribbon's lines return to their sizes.
+                   With My.MyProject.Forms.FormRibbonDisplay
+                       .Width = 1000
+                       .Width = 850
+                       Assert.Equal(.def_line2_font_size, CInt(.RichTextBox2.Font.Size))
+                   End With
                    My.MyProject.Forms.FormBigDisplay.Close()
                    My.MyProject.Forms.FormRibbonDisplay.Close()
                    Assert.False(Main.big_display_enabled Or Main.ribbon_display_enabled)

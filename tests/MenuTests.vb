@@ -20,6 +20,7 @@ Public Class MenuTests
                    Next
                    Main.ResetColourSchemeToolStripMenuItem.PerformClick()
                    My.MyProject.Forms.DialogResetColours.OK_Button.PerformClick()
+                   Assert.Equal(Color.Orange.ToArgb(), Main.GroupBoxDisplay.BackColor.ToArgb())
                    Program.Invoke("Ini_Data_Write")
                    Main.GroupBoxCCMode.BackColor = Color.Red
                    Program.Invoke("Ini_Data_Read")

@@ -77,7 +77,10 @@ Public Class ScreensTests
                    EditChannel(301, 4, "156.8")
                    EditChannel(301, 5, "FM")
                    Dim table As FormCTCSSTable = My.MyProject.Forms.FormCTCSSTable
-                   AddHandler table.Shown, Sub() Handler(table, "DataGridCTCSSTable_CellContentClick", table.DataGridCTCSSTable, New DataGridViewCellEventArgs(0, 2))
+                   AddHandler table.Shown, Sub()
+                                               Handler(table, "DataGridCTCSSTable_CellContentClick", table.DataGridCTCSSTable, New DataGridViewCellEventArgs(0, -1))
+                                               Handler(table, "DataGridCTCSSTable_CellContentClick", table.DataGridCTCSSTable, New DataGridViewCellEventArgs(0, 2))
+                                           End Sub
                    EditChannel(301, 6, "CTCSS")
                    EditChannel(301, 8, "5")
                    EditChannel(301, 10, "ON")
@@ -194,6 +197,16 @@ Public Class ScreensTests
                    f.ButtonMove.PerformClick()
                    Assert.StartsWith("Copied,01571000,FM", OnScanner(313))
                    Assert.StartsWith(" ,00000000", OnScanner(312))
+                   ' Onto a range that overlaps the channels moved: 313 and 314 to 314 and 315.
+                   SetChannel(314, "Next", "01574000", "FM")
+                   SelectChannel(313)
+                   SelectChannel(314)
+                   f.ButtonCopy.PerformClick()
+                   ClickRowHeader(f, f.DataGridViewBank1, "DataGridViewBank1_RowHeaderMouseClick", 313)
+                   f.ButtonMove.PerformClick()
+                   Assert.StartsWith(" ,00000000", OnScanner(313))
+                   Assert.StartsWith("Copied,01571000,FM", OnScanner(314))
+                   Assert.StartsWith("Next,01574000,FM", OnScanner(315))
                End Sub)
     End Sub
 
@@ -220,6 +233,15 @@ Public Class ScreensTests
                    Main.Get_Reception_Status()
                    Assert.Equal("315", Main.current_channel)
                    Assert.Equal("01572000", Main.current_frequency)
+                   ' Sorted by frequency, the channel's row is no longer its number less one.
+                   f.DataGridViewBank1.Sort(f.DataGridViewBank1.Columns(4), System.ComponentModel.ListSortDirection.Descending)
+                   Dim row As DataGridViewRow = f.DataGridViewBank1.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(2).Value) = 315)
+                   f.DataGridViewBank1.CurrentCell = row.Cells(3)
+                   HoldOn("01460000", "FM")
+                   f.ButtonTune.PerformClick()
+                   f.DataGridViewBank1.Sort(f.DataGridViewBank1.Columns(2), System.ComponentModel.ListSortDirection.Ascending)
+                   Main.Get_Reception_Status()
+                   Assert.Equal("315", Main.current_channel)
                End Sub)
     End Sub
 
