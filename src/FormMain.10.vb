@@ -439,7 +439,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = False
                 service_scan_active = False
                 service_scan_last_active = False
-                Call kk()
+                Call Scanner_Update_Display()
             End If
         Else
         End If
@@ -470,7 +470,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = True
                 service_scan_active = False
                 service_scan_last_active = False
-                Call kk()
+                Call Scanner_Update_Display()
             End If
         Else
         End If
@@ -508,7 +508,7 @@ Partial Public Class FormMain
                 custom_scan_last_active = False
                 service_scan_active = True
                 service_scan_last_active = True
-                Call kk()
+                Call Scanner_Update_Display()
             End If
         Else
         End If
@@ -613,7 +613,7 @@ Partial Public Class FormMain
                     service_scan_active = False
                 Else
                 End If
-                Call kk()
+                Call Scanner_Update_Display()
             End If
         Else
         End If

@@ -792,7 +792,7 @@ Partial Public Class FormMain
                 line6x = ""
             End If
 
-            kk()
+            Scanner_Update_Display()
 
             TextBoxDispLine1.Text = line1x
             TextBoxDispLine2.Text = line2x

@@ -87,7 +87,7 @@ Partial Public Class FormMain
     ''' the last used mode while none is running, and Control marks neither. All ten bank buttons
     ''' are reset to Control first, so each mode block below only paints its own banks green.
     ''' </summary>
-    Private Sub kk()
+    Private Sub Scanner_Update_Display()
 
         FillScanBankCheckBoxToolTips()
 
@@ -254,7 +254,7 @@ Partial Public Class FormMain
     ''' second, so "5,P" sends KEY,5,P. A string shorter than three characters leaves mode empty and
     ''' sends a trailing comma.
     ''' </summary>
-    Private Sub kl(ByVal inString As String)
+    Private Sub Key_Command(ByVal inString As String)
         WriteLog("=> Start_Key_Command()")
         Dim send As String = "KEY"
         Dim key As String = ""
