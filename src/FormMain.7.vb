@@ -240,9 +240,9 @@ Partial Public Class FormMain
                             Case Mid(bytes, 1, 19) = "ini_ftp_html_f1_px="
                                 ftp_html_f1_px = Mid(bytes, 20)
                             Case Mid(bytes, 1, 25) = "ini_ftp_html_back_colour="
-                                ftp_html_back_colour = Icell(Mid(bytes, 26))
+                                ftp_html_back_colour = input_a_colour(Mid(bytes, 26))
                             Case Mid(bytes, 1, 25) = "ini_ftp_html_fore_colour="
-                                ftp_html_fore_colour = Icell(Mid(bytes, 26))
+                                ftp_html_fore_colour = input_a_colour(Mid(bytes, 26))
                             Case Mid(bytes, 1, 20) = "ini_bat_meter_pos_x="
                                 bat_meter_pos_x = Val(Mid(bytes, 21))
                             Case Mid(bytes, 1, 20) = "ini_bat_meter_pos_y="
@@ -354,121 +354,121 @@ Partial Public Class FormMain
                                 End If
 
                             Case Mid(bytes, 1, 8) = "ini_cMe="
-                                cMe = Icell(Mid(bytes, 9))
+                                cMe = input_a_colour(Mid(bytes, 9))
                                 ' Each colour is applied to its control as soon as its record is
                                 ' read, so a colour line takes effect even if later records fail.
                                 Me.BackColor = cMe
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupMainBackGround="
                                 ' This value is kept as raw text, is not passed through
-                                ' Icell and is applied to no control here.
+                                ' input_a_colour and is applied to no control here.
                                 cGroupMainBackGround = Mid(bytes, 26)
 
 
                             Case Mid(bytes, 1, 19) = "ini_cMenuStripMain="
-                                cMenuStripMain = Icell(Mid(bytes, 20))
+                                cMenuStripMain = input_a_colour(Mid(bytes, 20))
                                 MenuStripMain.BackColor = cMenuStripMain
 
                             Case Mid(bytes, 1, 22) = "ini_cGroupBoxControls="
-                                cGroupBoxControls = Icell(Mid(bytes, 23))
+                                cGroupBoxControls = input_a_colour(Mid(bytes, 23))
                                 GroupBoxControls.BackColor = cGroupBoxControls
 
                             Case Mid(bytes, 1, 28) = "ini_cGroupBoxPowerResetRead="
-                                cGroupBoxPowerResetRead = Icell(Mid(bytes, 29))
+                                cGroupBoxPowerResetRead = input_a_colour(Mid(bytes, 29))
                                 GroupBoxPowerResetRead.BackColor = cGroupBoxPowerResetRead
 
                             Case Mid(bytes, 1, 22) = "ini_cGroupBoxBandPlan="
-                                cGroupBoxBandPlan = Icell(Mid(bytes, 23))
+                                cGroupBoxBandPlan = input_a_colour(Mid(bytes, 23))
                                 GroupBoxBandPlan.BackColor = cGroupBoxBandPlan
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxPriorityMode="
-                                cGroupBoxPriorityMode = Icell(Mid(bytes, 27))
+                                cGroupBoxPriorityMode = input_a_colour(Mid(bytes, 27))
                                 GroupBoxPriorityMode.BackColor = cGroupBoxPriorityMode
 
                             Case Mid(bytes, 1, 29) = "ini_cGroupBoxSearchCloseCall="
-                                cGroupBoxSearchCloseCall = Icell(Mid(bytes, 30))
+                                cGroupBoxSearchCloseCall = input_a_colour(Mid(bytes, 30))
                                 GroupBoxSearchCloseCall.BackColor = cGroupBoxSearchCloseCall
 
                             Case Mid(bytes, 1, 28) = "ini_cGroupBoxGlobalLockouts="
-                                cGroupBoxGlobalLockouts = Icell(Mid(bytes, 29))
+                                cGroupBoxGlobalLockouts = input_a_colour(Mid(bytes, 29))
                                 GroupBoxGlobalLockouts.BackColor = cGroupBoxGlobalLockouts
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxWeather="
-                                cGroupBoxWeather = Icell(Mid(bytes, 22))
+                                cGroupBoxWeather = input_a_colour(Mid(bytes, 22))
                                 GroupBoxWeather.BackColor = cGroupBoxWeather
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxCloseCall="
-                                cGroupBoxCloseCall = Icell(Mid(bytes, 24))
+                                cGroupBoxCloseCall = input_a_colour(Mid(bytes, 24))
                                 GroupBoxCloseCall.BackColor = cGroupBoxCloseCall
 
                             Case Mid(bytes, 1, 20) = "ini_cGroupBoxCCMode="
-                                cGroupBoxCCMode = Icell(Mid(bytes, 21))
+                                cGroupBoxCCMode = input_a_colour(Mid(bytes, 21))
                                 GroupBoxCCMode.BackColor = cGroupBoxCCMode
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxCCBands="
-                                cGroupBoxCCBands = Icell(Mid(bytes, 22))
+                                cGroupBoxCCBands = input_a_colour(Mid(bytes, 22))
                                 GroupBoxCCBands.BackColor = cGroupBoxCCBands
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxCCAlert="
-                                cGroupBoxCCAlert = Icell(Mid(bytes, 22))
+                                cGroupBoxCCAlert = input_a_colour(Mid(bytes, 22))
                                 GroupBoxCCAlert.BackColor = cGroupBoxCCAlert
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxCCLockout="
-                                cGroupBoxCCLockout = Icell(Mid(bytes, 24))
+                                cGroupBoxCCLockout = input_a_colour(Mid(bytes, 24))
                                 GroupBoxCCLockout.BackColor = cGroupBoxCCLockout
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxScanner="
-                                cGroupBoxScanner = Icell(Mid(bytes, 22))
+                                cGroupBoxScanner = input_a_colour(Mid(bytes, 22))
                                 ' The cGroupBoxScanner colour is applied to
                                 ' GroupBoxScannerVirtual.
                                 GroupBoxScannerVirtual.BackColor = cGroupBoxScanner
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxDisplay="
-                                cGroupBoxDisplay = Icell(Mid(bytes, 22))
+                                cGroupBoxDisplay = input_a_colour(Mid(bytes, 22))
                                 GroupBoxDisplay.BackColor = cGroupBoxDisplay
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxBearcat="
-                                cGroupBoxBearcat = Icell(Mid(bytes, 22))
+                                cGroupBoxBearcat = input_a_colour(Mid(bytes, 22))
                                 GroupBoxBearcat.BackColor = cGroupBoxBearcat
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupBoxScanButtons="
-                                cGroupBoxScanButtons = Icell(Mid(bytes, 26))
+                                cGroupBoxScanButtons = input_a_colour(Mid(bytes, 26))
                                 GroupBoxScanButtons.BackColor = cGroupBoxScanButtons
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxScanControls="
-                                cGroupBoxScanControls = Icell(Mid(bytes, 27))
+                                cGroupBoxScanControls = input_a_colour(Mid(bytes, 27))
                                 GroupBoxScanControls.BackColor = cGroupBoxScanControls
 
                             Case Mid(bytes, 1, 23) = "ini_cGroupBoxScanBanks="
-                                cGroupBoxScanBanks = Icell(Mid(bytes, 24))
+                                cGroupBoxScanBanks = input_a_colour(Mid(bytes, 24))
                                 GroupBoxScanBanks.BackColor = cGroupBoxScanBanks
 
                             Case Mid(bytes, 1, 25) = "ini_cGroupBoxSearchBanks="
-                                cGroupBoxSearchBanks = Icell(Mid(bytes, 26))
+                                cGroupBoxSearchBanks = input_a_colour(Mid(bytes, 26))
                                 GroupBoxSearchBanks.BackColor = cGroupBoxSearchBanks
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxServiceBanks="
-                                cGroupBoxServiceBanks = Icell(Mid(bytes, 27))
+                                cGroupBoxServiceBanks = input_a_colour(Mid(bytes, 27))
                                 GroupBoxServiceBanks.BackColor = cGroupBoxServiceBanks
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxComPort="
-                                cGroupBoxComPort = Icell(Mid(bytes, 22))
+                                cGroupBoxComPort = input_a_colour(Mid(bytes, 22))
                                 GroupBoxComPort.BackColor = cGroupBoxComPort
 
                             Case Mid(bytes, 1, 19) = "ini_cGroupBoxClock="
-                                cGroupBoxClock = Icell(Mid(bytes, 20))
+                                cGroupBoxClock = input_a_colour(Mid(bytes, 20))
                                 GroupBoxClock.BackColor = cGroupBoxClock
 
                             Case Mid(bytes, 1, 26) = "ini_cGroupBoxBandStepMode="
-                                cGroupBoxBandStepMode = Icell(Mid(bytes, 27))
+                                cGroupBoxBandStepMode = input_a_colour(Mid(bytes, 27))
                                 GroupBoxBandStepMode.BackColor = cGroupBoxBandStepMode
 
                             Case Mid(bytes, 1, 21) = "ini_cGroupBoxNotepad="
-                                cGroupBoxNotepad = Icell(Mid(bytes, 22))
+                                cGroupBoxNotepad = input_a_colour(Mid(bytes, 22))
                                 GroupBoxNotepad.BackColor = cGroupBoxNotepad
 
                             Case Mid(bytes, 1, 20) = "ini_cGroupBoxRecord="
-                                cGroupBoxRecord = Icell(Mid(bytes, 21))
+                                cGroupBoxRecord = input_a_colour(Mid(bytes, 21))
                                 GroupBoxRecord.BackColor = cGroupBoxRecord
 
 

@@ -7,18 +7,18 @@ Partial Public Class FormMain
     ''' black) cannot come back from the file. Any other text is converted to an Integer ARGB value,
     ''' so a non-numeric field throws instead of falling back to the default.
     ''' </summary>
-    Private Function Icell(ByVal row2parseSTR As String) As Drawing.Color
-        Dim Icell_ As Drawing.Color                         ' return colour var
-        Icell_ = SystemColors.Control                       ' default colour
+    Private Function input_a_colour(ByVal row2parseSTR As String) As Drawing.Color
+        Dim colour_value As Drawing.Color                   ' return colour var
+        colour_value = SystemColors.Control                 ' default colour
         row2parseSTR = Trim$(row2parseSTR)                  ' remove any leading or trailing white spaces
         row2parseSTR = RTrim$(row2parseSTR)                 ' remove any trailing white spaces
         If row2parseSTR = "0" Then                          ' check for zero value field
         Else                                                ' else convert the to color
             ' The text must be the decimal ARGB integer written by ToArgb.ToString, so "-16777216"
             ' gives opaque black (ARGB FF000000), the same value Color.Black.ToArgb produces.
-            Icell_ = Drawing.Color.FromArgb((row2parseSTR)) ' convert the colour values
+            colour_value = Drawing.Color.FromArgb((row2parseSTR)) ' convert the colour values
         End If
-        Return Icell_
+        Return colour_value
     End Function
 
     ''' <summary>
@@ -115,8 +115,8 @@ Partial Public Class FormMain
         OutString &= "ini_ftp_html_p1_px=" & ftp_html_p1_px & vbCrLf                                            ' MOD V1.9.3
         OutString &= "ini_ftp_html_p2_px=" & ftp_html_p2_px & vbCrLf                                            ' MOD V1.9.3
         OutString &= "ini_ftp_html_f1_px=" & ftp_html_f1_px & vbCrLf                                            ' MOD V1.9.3
-        ' HTML colours are stored as ARGB integers so Icell can read them back; 139 onward use the
-        ' same form.
+        ' HTML colours are stored as ARGB integers so input_a_colour can read them back; 139 onward
+        ' use the same form.
         OutString &= "ini_ftp_html_back_colour=" & ftp_html_back_colour.ToArgb.ToString & vbCrLf                ' MOD V1.9.3
         OutString &= "ini_ftp_html_fore_colour=" & ftp_html_fore_colour.ToArgb.ToString & vbCrLf                ' MOD V1.9.3
         OutString &= "# Form Position Data" & vbCrLf
