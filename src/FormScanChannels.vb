@@ -99,7 +99,7 @@ Partial Public Class FormScanChannels
     End Sub
 
 
-    Private Sub DataGridViewBank1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBank1.CellDoubleClick
+    Private Sub DataGridViewBank1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBank1.CellDoubleClick
         Dim tempz As Integer = 0
         If e.RowIndex < 0 Then
             Exit Sub
@@ -111,7 +111,7 @@ Partial Public Class FormScanChannels
             Scan_Channel_Tune(tempz)         ' Bank, Channel, Chan Name, Frequency
         End If
     End Sub
-    Private Sub DataGridViewBank1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBank1.CellContentDoubleClick
+    Private Sub DataGridViewBank1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBank1.CellContentDoubleClick
         Dim temps As String = ""
         Dim tempi As Integer = 0
         Dim tempz As Integer = 0
