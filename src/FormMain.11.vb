@@ -277,7 +277,7 @@ Partial Public Class FormMain
 
         'Delay low channels
         skip_Tone_Get = False
-        If current_channel <> "0" And CInt(current_channel) <= def_port_timeout Then
+        If current_channel <> "0" And CInt(current_channel) <= number_scan_channels Then
             current_name_tag = scan_banks_chan_name(CInt(current_channel))
             If scan_banks_delay(CInt(current_channel)) = "0" Then
                 ' A channel whose delay entry is "0" sets skip_Tone_Get.

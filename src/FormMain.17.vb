@@ -541,9 +541,7 @@ Partial Public Class FormMain
         Dim base As Integer = 1560000
         Dim base_diff As Integer = 46000
         Dim base_61 As Integer = 29750
-        ' sep takes its value from def_port_timeout (500), so changing the port timeout constant
-        ' also changes every marine frequency computed here.
-        Dim sep As Integer = def_port_timeout
+        Dim sep As Integer = 500
         Dim y As Integer = 0
         Dim six_oh As Boolean = False
 

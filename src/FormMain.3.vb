@@ -490,7 +490,7 @@ Partial Public Class FormMain
                     Case Is > (rssi_base + 75)
                         ProgressBarRSSI.Value = 4
 
-                    Case Is > (rssi_base + default_prevnnnn_max)
+                    Case Is > (rssi_base + 50)
                         ProgressBarRSSI.Value = 3
 
                     Case Is > (rssi_base + 25)

@@ -478,11 +478,11 @@ ExitSend:
         With ToolTip1
             ' Setting AutomaticDelay also sets the other tooltip delays, so it must come first for
             ' the explicit values below to hold. The values used here are 500, 50 and 1000 ms.
-            .AutomaticDelay = def_port_timeout
+            .AutomaticDelay = 500
             .AutoPopDelay = 5000
             .BackColor = Color.AntiqueWhite
-            .InitialDelay = default_prevnnnn_max
-            .ReshowDelay = default_clock_tick
+            .InitialDelay = 50
+            .ReshowDelay = 1000
             .IsBalloon = False
             .ShowAlways = True
             .Active = True

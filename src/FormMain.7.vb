@@ -300,10 +300,10 @@ Partial Public Class FormMain
                                 If notepad_form_pos_y <= 0 Then notepad_form_pos_y = 45
                             Case Mid(bytes, 1, 27) = "ini_big_display_form_pos_x="
                                 big_display_form_pos_x = Val(Mid(bytes, 28))
-                                If big_display_form_pos_x <= 0 Then big_display_form_pos_x = default_prevnnnn_max
+                                If big_display_form_pos_x <= 0 Then big_display_form_pos_x = 50
                             Case Mid(bytes, 1, 27) = "ini_big_display_form_pos_y="
                                 big_display_form_pos_y = Val(Mid(bytes, 28))
-                                If big_display_form_pos_y <= 0 Then big_display_form_pos_y = default_prevnnnn_max
+                                If big_display_form_pos_y <= 0 Then big_display_form_pos_y = 50
                             Case Mid(bytes, 1, 28) = "ini_big_display_form_size_x="
                                 big_display_form_size_x = Val(Mid(bytes, 29))
                                 ' The size is held to at least 200 wide and 250 high; smaller
@@ -314,10 +314,10 @@ Partial Public Class FormMain
                                 If big_display_form_size_y <= 250 Then big_display_form_size_y = 250
                             Case Mid(bytes, 1, 30) = "ini_ribbon_display_form_pos_x="
                                 ribbon_display_form_pos_x = Val(Mid(bytes, 31))
-                                If ribbon_display_form_pos_x <= 0 Then ribbon_display_form_pos_x = default_prevnnnn_max
+                                If ribbon_display_form_pos_x <= 0 Then ribbon_display_form_pos_x = 50
                             Case Mid(bytes, 1, 30) = "ini_ribbon_display_form_pos_y="
                                 ribbon_display_form_pos_y = Val(Mid(bytes, 31))
-                                If ribbon_display_form_pos_y <= 0 Then ribbon_display_form_pos_y = default_prevnnnn_max
+                                If ribbon_display_form_pos_y <= 0 Then ribbon_display_form_pos_y = 50
                             Case Mid(bytes, 1, 31) = "ini_ribbon_display_form_size_x="
                                 ribbon_display_form_size_x = Val(Mid(bytes, 32))
                                 ' The ribbon size is held to at least 845 by 62.

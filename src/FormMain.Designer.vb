@@ -420,7 +420,7 @@ Partial Class FormMain
         Me.ButtonReadScanner.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonReadScanner.Location = New System.Drawing.Point(122, 20)
         Me.ButtonReadScanner.Name = "ButtonReadScanner"
-        Me.ButtonReadScanner.Size = New System.Drawing.Size(default_prevnnnn_max, 23)
+        Me.ButtonReadScanner.Size = New System.Drawing.Size(50, 23)
         Me.ButtonReadScanner.TabIndex = 0
         Me.ButtonReadScanner.Text = "Read"
         Me.ToolTip1.SetToolTip(Me.ButtonReadScanner, "Read Scanner Again")
@@ -429,7 +429,7 @@ Partial Class FormMain
         Me.ButtonResetScanner.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonResetScanner.Location = New System.Drawing.Point(66, 20)
         Me.ButtonResetScanner.Name = "ButtonResetScanner"
-        Me.ButtonResetScanner.Size = New System.Drawing.Size(default_prevnnnn_max, 23)
+        Me.ButtonResetScanner.Size = New System.Drawing.Size(50, 23)
         Me.ButtonResetScanner.TabIndex = 0
         Me.ButtonResetScanner.Text = "Reset"
         Me.ToolTip1.SetToolTip(Me.ButtonResetScanner, "Reset Scanner to original factory data")
@@ -438,7 +438,7 @@ Partial Class FormMain
         Me.ButtonPowerOff.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonPowerOff.Location = New System.Drawing.Point(10, 20)
         Me.ButtonPowerOff.Name = "ButtonPowerOff"
-        Me.ButtonPowerOff.Size = New System.Drawing.Size(default_prevnnnn_max, 23)
+        Me.ButtonPowerOff.Size = New System.Drawing.Size(50, 23)
         Me.ButtonPowerOff.TabIndex = 0
         Me.ButtonPowerOff.Text = "Pwr Off"
         Me.ToolTip1.SetToolTip(Me.ButtonPowerOff, "Power Scanner Off")
@@ -703,7 +703,7 @@ Partial Class FormMain
         Me.RadioButtonPriScan.Cursor = System.Windows.Forms.Cursors.Hand
         Me.RadioButtonPriScan.Location = New System.Drawing.Point(7, 36)
         Me.RadioButtonPriScan.Name = "RadioButtonPriScan"
-        Me.RadioButtonPriScan.Size = New System.Drawing.Size(default_prevnnnn_max, 17)
+        Me.RadioButtonPriScan.Size = New System.Drawing.Size(50, 17)
         Me.RadioButtonPriScan.TabIndex = 2
         Me.RadioButtonPriScan.TabStop = True
         Me.RadioButtonPriScan.Text = "Scan"
@@ -824,7 +824,7 @@ Partial Class FormMain
         Me.CheckBoxSVC3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CheckBoxSVC3.Location = New System.Drawing.Point(7, 60)
         Me.CheckBoxSVC3.Name = "CheckBoxSVC3"
-        Me.CheckBoxSVC3.Size = New System.Drawing.Size(default_prevnnnn_max, 17)
+        Me.CheckBoxSVC3.Size = New System.Drawing.Size(50, 17)
         Me.CheckBoxSVC3.TabIndex = 2
         Me.CheckBoxSVC3.Text = "PMR"
         Me.ToolTip1.SetToolTip(Me.CheckBoxSVC3, "set by program")
@@ -1239,7 +1239,7 @@ Partial Class FormMain
         'RadioButtonCCModeDND
         Me.RadioButtonCCModeDND.AutoSize = True
         Me.RadioButtonCCModeDND.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.RadioButtonCCModeDND.Location = New System.Drawing.Point(7, default_prevnnnn_max)
+        Me.RadioButtonCCModeDND.Location = New System.Drawing.Point(7, 50)
         Me.RadioButtonCCModeDND.Name = "RadioButtonCCModeDND"
         Me.RadioButtonCCModeDND.Size = New System.Drawing.Size(49, 17)
         Me.RadioButtonCCModeDND.TabIndex = 2
@@ -1649,7 +1649,7 @@ Partial Class FormMain
         Me.TextBoxLatency.Name = "TextBoxLatency"
         Me.TextBoxLatency.ReadOnly = True
         Me.TextBoxLatency.Size = New System.Drawing.Size(45, 20)
-        Me.TextBoxLatency.TabIndex = default_prevnnnn_max
+        Me.TextBoxLatency.TabIndex = 50
         Me.ToolTip1.SetToolTip(Me.TextBoxLatency, resources.GetString("TextBoxLatency.ToolTip"))
         'ButtonStepEdit
         Me.ButtonStepEdit.Cursor = System.Windows.Forms.Cursors.Hand
