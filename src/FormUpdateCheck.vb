@@ -25,10 +25,9 @@ Public Class FormUpdateCheck
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
 
         Dim html, findversion, RemotePV, LocalPV As String
-        Dim position, length As Integer
+        Dim position As Integer
         findversion = "Version = V"
         position = 0
-        length = Len("1.0.0.0")
         RemotePV = ""
         LocalPV = FormMain.program_version
         TextBoxThisVersion.Text = LocalPV
