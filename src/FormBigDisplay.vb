@@ -218,19 +218,12 @@ Public Class FormBigDisplay
     Private Sub set_fonts(ByVal incr As Integer)
         ' The font name is read back from the control, so the face set in the designer is kept
         ' and only the size changes.
-        Call replace_font(Me.RichTextBox1, def_line1_font_size + incr)
-        Call replace_font(Me.RichTextBox2, def_line2_font_size + incr)
-        Call replace_font(Me.RichTextBox3, def_line3_font_size + incr)
-        Call replace_font(Me.RichTextBox4, def_line4_font_size + incr)
-        Call replace_font(Me.RichTextBox5, def_line5_font_size + incr)
-        Call replace_font(Me.RichTextBox6, def_line6_font_size + incr)
-    End Sub
-
-    Private Sub replace_font(box As RichTextBox, size As Integer)
-        Dim old_font As Font = box.Font
-        box.Font = New Font(old_font.Name, size, FontStyle.Bold)
-        ' Keep an inherited parent font alive; only the box's own font is released.
-        If box.Parent IsNot Nothing AndAlso old_font IsNot box.Parent.Font Then old_font.Dispose()
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox1, def_line1_font_size + incr)
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox2, def_line2_font_size + incr)
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox3, def_line3_font_size + incr)
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox4, def_line4_font_size + incr)
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox5, def_line5_font_size + incr)
+        Call FormRibbonDisplay.replace_font(Me.RichTextBox6, def_line6_font_size + incr)
     End Sub
 
     Private Sub FormBigDisplay_Move(sender As Object, e As System.EventArgs) Handles Me.Move

@@ -839,7 +839,7 @@ Partial Public Class FormMain
 
     Private Sub Set_Disp_Font(box As TextBox, size As Single)
         Dim f As System.Drawing.Font = box.Font
-        If f.Style = FontStyle.Bold AndAlso f.Size = size AndAlso (f.Name = font_name OrElse f.OriginalFontName = font_name) Then
+        If f.Bold AndAlso f.Size = size AndAlso f.Name = font_name Then
             Exit Sub
         End If
         box.Font = New System.Drawing.Font(font_name, size, FontStyle.Bold)

@@ -380,7 +380,7 @@ skip_all_checks:
         End If
     End Sub
 
-    Private Sub DataGridViewAutosaved_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewAutosaved.CellContentDoubleClick
+    Private Sub DataGridViewAutosaved_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewAutosaved.CellDoubleClick
         Dim data_line_number As Integer = 0
 
         If e.RowIndex < 0 Then
@@ -397,26 +397,8 @@ skip_all_checks:
         data_line_number = CInt(DataGridViewAutosaved.Item(0, e.RowIndex).Value)
 
 
+        ' A double-click on a cell's text raises this event too, so this one handler tunes once.
         ' Only the Location, Date & Time, Frequency and Mod columns tune the scanner.
-        If e.ColumnIndex < 4 Then
-            Exit Sub                         ' Tuning for these columns is done by the CellDoubleClick handler
-        End If
-    End Sub
-
-    Private Sub DataGridViewAutosaved_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewAutosaved.CellDoubleClick
-        Dim data_line_number As Integer = 0
-
-        If e.RowIndex < 0 Then
-            Exit Sub
-        End If
-        If FormMain.scan_scan_active = True Or FormMain.scan_scan_last_active = True Then
-            FormMain.ButtonScanCustom.PerformClick()
-            FormMain.ButtonHold.PerformClick()
-        End If
-
-        data_line_number = CInt(DataGridViewAutosaved.Item(0, e.RowIndex).Value)
-
-
         If e.ColumnIndex < 4 Then
             'fast tune to frequency and modulation mode
             FormMain.QuickSearchHold(FormMain.autosaved_frequency(data_line_number), "", FormMain.autosaved_modulation(data_line_number), "", "", "", "", "", "", "", "", "", "")

@@ -92,7 +92,7 @@ Public Class FormRibbonDisplay
         Call replace_font(Me.RichTextBox6, def_line6_font_size + font_increase)
     End Sub
 
-    Private Sub replace_font(box As RichTextBox, size As Integer)
+    Friend Shared Sub replace_font(box As RichTextBox, size As Integer)
         Dim old_font As Font = box.Font
         box.Font = New Font(old_font.Name, size, FontStyle.Bold)
         ' Keep an inherited parent font alive; only the box's own font is released.
