@@ -265,15 +265,15 @@ Public Class FormBandSettings
         FormMain.Display()
         Application.DoEvents()
         menu_text = FormMain.display_active_menu_item
-        ' Presses ">" and re-reads the display until the active menu item equals menu_target. The
-        ' loop ends only on an exact match.
+        ' Presses ">" and re-reads the display until the active menu item equals menu_target, or
+        ' until the menu comes round again to the item it opened on, which E then keeps.
         Do While FormMain.display_active_menu_item <> menu_target
-            menu_text = FormMain.display_active_menu_item
             FormMain.Key_Press(">")
             FormMain.Display()
             FormMain.Get_Status()
             FormMain.Display()
             Application.DoEvents()
+            If FormMain.display_active_menu_item = menu_text Then Exit Do
         Loop
         FormMain.Key_Press("E")
         If beep_disabled Then

@@ -393,6 +393,8 @@ Public Class ScreensTests
                    f.Show()
                    Edit(f, f.DataGridViewBands, "DataGridViewBands_CellEndEdit", 1, 24, "06.25")
                    Edit(f, f.DataGridViewBands, "DataGridViewBands_CellEndEdit", 2, 2, "AM")
+                   ' A step the scanner's menu doesn't list for band 1: one round of the menu keeps its own.
+                   Edit(f, f.DataGridViewBands, "DataGridViewBands_CellEndEdit", 1, 0, "20.00")
                    f.Close()
                    ' As at a new start: the program's own copy back at the defaults.
                    Main.band_step(1, 25) = "12.50"
@@ -402,6 +404,7 @@ Public Class ScreensTests
                    Try
                        Assert.Equal("06.25", f.DataGridViewBands.Item(1, 24).Value)
                        Assert.Equal("AM", f.DataGridViewBands.Item(2, 2).Value)
+                       Assert.Equal("05.00", f.DataGridViewBands.Item(1, 0).Value)
                    Finally
                        Edit(f, f.DataGridViewBands, "DataGridViewBands_CellEndEdit", 1, 24, "DEFAULT")
                        Edit(f, f.DataGridViewBands, "DataGridViewBands_CellEndEdit", 2, 2, "DEFAULT")
