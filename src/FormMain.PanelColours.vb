@@ -105,9 +105,9 @@ Partial Public Class FormMain
     Private Sub Me_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' ColorDialog1 is shared by every panel, so it opens on the last colour chosen for any
-            ' of them. The colour is kept in cMe as well as applied, and each panel handler below
-            ' follows the same pattern with its own c variable.
-            ColorDialog1.ShowDialog()
+            ' of them. A colour chosen with OK is kept in cMe as well as applied, Cancel changes
+            ' nothing, and each panel handler below follows the same pattern with its own c variable.
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Me.BackColor = ColorDialog1.Color
             cMe = ColorDialog1.Color
         End If
@@ -115,14 +115,14 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxControls_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxControls.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxControls.BackColor = ColorDialog1.Color
             cGroupBoxControls = ColorDialog1.Color
         End If
     End Sub
     Private Sub GroupBoxPowerResetRead_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxPowerResetRead.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxPowerResetRead.BackColor = ColorDialog1.Color
             cGroupBoxPowerResetRead = ColorDialog1.Color
         End If
@@ -130,7 +130,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxBandPlan_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxBandPlan.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxBandPlan.BackColor = ColorDialog1.Color
             cGroupBoxBandPlan = ColorDialog1.Color
         End If
@@ -138,7 +138,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxPriorityMode_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxPriorityMode.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxPriorityMode.BackColor = ColorDialog1.Color
             cGroupBoxPriorityMode = ColorDialog1.Color
         End If
@@ -146,7 +146,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxSearchCloseCall_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxSearchCloseCall.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxSearchCloseCall.BackColor = ColorDialog1.Color
             cGroupBoxSearchCloseCall = ColorDialog1.Color
         End If
@@ -154,7 +154,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxGlobalLockouts_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxGlobalLockouts.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxGlobalLockouts.BackColor = ColorDialog1.Color
             cGroupBoxGlobalLockouts = ColorDialog1.Color
         End If
@@ -162,7 +162,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxWeather_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxWeather.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxWeather.BackColor = ColorDialog1.Color
             cGroupBoxWeather = ColorDialog1.Color
         End If
@@ -170,7 +170,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxCloseCall_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxCloseCall.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxCloseCall.BackColor = ColorDialog1.Color
             cGroupBoxCloseCall = ColorDialog1.Color
         End If
@@ -178,7 +178,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxCCMode_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxCCMode.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxCCMode.BackColor = ColorDialog1.Color
             cGroupBoxCCMode = ColorDialog1.Color
         End If
@@ -186,7 +186,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxCCBands_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxCCBands.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxCCBands.BackColor = ColorDialog1.Color
             cGroupBoxCCBands = ColorDialog1.Color
         End If
@@ -194,7 +194,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxCCAlert_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxCCAlert.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxCCAlert.BackColor = ColorDialog1.Color
             cGroupBoxCCAlert = ColorDialog1.Color
         End If
@@ -202,7 +202,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxCCLockout_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxCCLockout.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxCCLockout.BackColor = ColorDialog1.Color
             cGroupBoxCCLockout = ColorDialog1.Color
         End If
@@ -210,7 +210,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxScannerVirtual_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxScannerVirtual.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxScannerVirtual.BackColor = ColorDialog1.Color
             ' The colour for the GroupBoxScannerVirtual control is kept in cGroupBoxScanner, whose
             ' name does not match the control's.
@@ -220,7 +220,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxDisplay_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxDisplay.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxDisplay.BackColor = ColorDialog1.Color
             cGroupBoxDisplay = ColorDialog1.Color
         End If
@@ -228,7 +228,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxBearcat_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxBearcat.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxBearcat.BackColor = ColorDialog1.Color
             cGroupBoxBearcat = ColorDialog1.Color
         End If
@@ -236,7 +236,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxScanButtons_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxScanButtons.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxScanButtons.BackColor = ColorDialog1.Color
             cGroupBoxScanButtons = ColorDialog1.Color
         End If
@@ -244,7 +244,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxScanControls_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxScanControls.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxScanControls.BackColor = ColorDialog1.Color
             cGroupBoxScanControls = ColorDialog1.Color
         End If
@@ -252,7 +252,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxScanBanks_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxScanBanks.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxScanBanks.BackColor = ColorDialog1.Color
             cGroupBoxScanBanks = ColorDialog1.Color
         End If
@@ -260,7 +260,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxSearchBanks_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxSearchBanks.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxSearchBanks.BackColor = ColorDialog1.Color
             cGroupBoxSearchBanks = ColorDialog1.Color
         End If
@@ -268,7 +268,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxServiceBanks_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxServiceBanks.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxServiceBanks.BackColor = ColorDialog1.Color
             cGroupBoxServiceBanks = ColorDialog1.Color
         End If
@@ -276,7 +276,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxComPort_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxComPort.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxComPort.BackColor = ColorDialog1.Color
             cGroupBoxComPort = ColorDialog1.Color
         End If
@@ -284,7 +284,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxClock_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxClock.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxClock.BackColor = ColorDialog1.Color
             cGroupBoxClock = ColorDialog1.Color
         End If
@@ -292,7 +292,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxBandStepMode_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxBandStepMode.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxBandStepMode.BackColor = ColorDialog1.Color
             cGroupBoxBandStepMode = ColorDialog1.Color
         End If
@@ -300,7 +300,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxNotepad_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxNotepad.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxNotepad.BackColor = ColorDialog1.Color
             cGroupBoxNotepad = ColorDialog1.Color
         End If
@@ -308,7 +308,7 @@ Partial Public Class FormMain
 
     Private Sub GroupBoxRecord_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GroupBoxRecord.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             GroupBoxRecord.BackColor = ColorDialog1.Color
             cGroupBoxRecord = ColorDialog1.Color
         End If
@@ -317,7 +317,7 @@ Partial Public Class FormMain
 
     Private Sub MenuStripMain_Mouse_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles MenuStripMain.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ColorDialog1.ShowDialog()
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             MenuStripMain.BackColor = ColorDialog1.Color
             cMenuStripMain = ColorDialog1.Color
         End If

@@ -10,6 +10,11 @@ Public Class MenuTests
                    For Each box As String In boxes
                        Program.Invoke(box & "_Mouse_Click", Main, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                    Next
+                   Dim plan As Integer = Main.GroupBoxBandPlan.BackColor.ToArgb()
+                   Ui.Answer = "Cancel"
+                   Program.Invoke("GroupBoxBandPlan_Mouse_Click", Main, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                   Ui.Answer = "OK"
+                   Assert.Equal(plan, Main.GroupBoxBandPlan.BackColor.ToArgb())
                    Program.Invoke("Ini_Data_Write")
                    For Each box As String In boxes
                        Back(box).BackColor = SystemColors.Control
