@@ -161,7 +161,9 @@ Partial Public Class FormMain
             ' recording.
             _recproc = New Un4seen.Bass.RECORDPROC(AddressOf MyRecording) ' Define Recording Process
             audio_rc = Bass.BASS_ErrorGetCode()
-            If audio_rc <> 0 Then
+            ' The delegate makes no BASS call, so after a failed input query (info -1, already taken
+            ' as "Error Input") the code read here is that query's, and it doesn't cancel.
+            If audio_rc <> 0 AndAlso info <> -1 Then
                 ShowRecError("BASS _recproc RECORDPROC Error - Recording Cancelled!", audio_rc)
                 Return
             End If
